@@ -1,0 +1,49 @@
+Partial Class frm_20_MetricRatingReinfInput
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbo_ExtWall_MidHeight_Bar1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_ExtWall_MidHeight As System.Windows.Forms.Label
+    Friend WithEvents ntxt_ExtWall_BtmCorner_Spa As IxtaVan.NumericTextBox
+    Friend WithEvents cbo_ExtWall_BtmCorner_Bar2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_ExtWall_BtmCorner_Bar1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ntxt_ExtWall_TopCorner_Spa As IxtaVan.NumericTextBox
+    Friend WithEvents cbo_ExtWall_TopCorner_Bar2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_ExtWall_TopCorner_Bar1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents gbox_IntWall As System.Windows.Forms.GroupBox
+    Friend WithEvents ntxt_IntWall_Spa As IxtaVan.NumericTextBox
+    Friend WithEvents cbo_IntWall_Bar2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_IntWall_Bar1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents lbl_IntWall As System.Windows.Forms.Label
+    Friend WithEvents btn_Close As System.Windows.Forms.Button
+    Friend WithEvents btn_RestoreDefaults As System.Windows.Forms.Button
+    Friend WithEvents cbo_Slab_Top_Corner_Bar1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lbl_ExtWall_BtmCorner As System.Windows.Forms.Label
+    Friend WithEvents lbl_ExtWall_TopCorner As System.Windows.Forms.Label
+    Friend WithEvents ntxt_Slab_Btm_Ext_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ntxt_Slab_Top_Wall_Lt_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Slab_Top_Corner_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Slab_Btm_Int_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Floor_Btm_Wall_Lt_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Floor_Btm_Corner_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Floor_Top_Int_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Floor_Top_Ext_Eff_Flex As IxtaVan.NumericTextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ntxt_Slab_Top_Wall_Lt_Eff_Shear As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Slab_Top_Corner_Eff_Shear As IxtaVan.NumericTextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ntxt_Floor_Btm_Wall_Lt_Eff_Shear As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Floor_Btm_Corner_Eff_Shear As IxtaVan.NumericTextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ntxt_Slab_Btm_Ext_Eff_Shear As IxtaVan.NumericTextBox
+    Friend WithEvents ntxt_Floor_Top_Ext_Eff_Shear As IxtaVan.NumericTextBox
+End Class

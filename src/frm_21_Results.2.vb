@@ -1,0 +1,126 @@
+Partial Public Class frm_21_Results
+    Inherits System.Windows.Forms.Form
+
+    Private Sub frm_21_Results_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+
+    End Sub
+
+    Public Sub frm_21_Results_Load _
+    (sender As Object,
+    e As System.EventArgs)
+        frm_21_Results_LoadValues()
+    End Sub
+
+    ''' <summary>
+    ''' Shows only the grid for 1, 2 or 3 cells. The report buttons read the selected row from the
+    ''' grid for the same cell count, so both must switch on the same value.
+    ''' </summary>
+    Public Sub frm_21_Results_LoadValues()
+        ' Any other cell count changes no visibility and leaves the grids as they already were.
+        Select Case frm_01_MainAppForm.TheCulvert.Geometry.iNoOfCells
+            Case 1
+                Me.dgv_SingleReinfData.Visible = True
+                Me.dgv_TwinReinfData.Visible = False
+                Me.dgv_TripleReinfData.Visible = False
+            Case 2
+                Me.dgv_SingleReinfData.Visible = False
+                Me.dgv_TwinReinfData.Visible = True
+                Me.dgv_TripleReinfData.Visible = False
+            Case 3
+                Me.dgv_SingleReinfData.Visible = False
+                Me.dgv_TwinReinfData.Visible = False
+                Me.dgv_TripleReinfData.Visible = True
+        End Select
+    End Sub
+
+    Private Sub btn_AutoDesign_Click _
+(sender As Object,
+e As System.EventArgs) _
+Handles btn_AutoDesign.Click
+        ' Set design mode flag to true
+        frm_01_MainAppForm.TheCulvert.CulvertOptions.bIsProgramInDesignMode = True
+        ' User message
+        Me.gbox_Results.Text = "Summary of Noncompliant Elements"
+        ' Autodesign
+        frm_01_MainAppForm.AutoDesign()
+    End Sub
+    Private Sub btn_LongAutoReport_Click _
+    (sender As Object,
+    e As System.EventArgs) Handles btn_LongAutoReport.Click
+        ' Prepare report
+        Dim TheReport As New cls_Report
+        ' Any failure here shows the same "Run Auto Design first." message. That covers a missing
+        ' report, a grid with no current row, and a failed cast alike.
+        Try
+
+            ' Any other cell count leaves TheReport as the new cls_Report created above, and that
+            ' report is opened.
+            Select Case frm_01_MainAppForm.TheCulvert.Geometry.iNoOfCells
+                Case 1
+                    ' Grid row indices start at 0 but reports are looked up from 1, so row 0 opens
+                    ' report 1 and row 2 opens report 3. Grid rows and stored reports must stay in
+                    ' the same order.
+                    TheReport = _
+                        CType(frm_01_MainAppForm.TheCulvert.LongDesignReports( _
+                                                                Me.dgv_SingleReinfData.CurrentRow.Index _
+                                                                + 1),  _
+                                                            cls_Report)
+                Case 2
+                    TheReport = _
+                        CType(frm_01_MainAppForm.TheCulvert.LongDesignReports( _
+                                                                Me.dgv_TwinReinfData.CurrentRow.Index _
+                                                                + 1),  _
+                                                          cls_Report)
+                Case 3
+                    TheReport = _
+                        CType(frm_01_MainAppForm.TheCulvert.LongDesignReports( _
+                                                                Me.dgv_TripleReinfData.CurrentRow.Index _
+                                                                + 1),  _
+                                                          cls_Report)
+            End Select
+
+            OpenReport(TheReport)
+        Catch ex As Exception
+            MsgBox("Run Auto Design first.", , "Auto Design Report")
+        End Try
+
+    End Sub
+
+    Private Sub btn_ShortAutoReport_Click_1 _
+    (sender As Object,
+    e As System.EventArgs) Handles btn_ShortAutoReport.Click
+        ' Prepare report
+        Dim TheReport As New cls_Report
+        Try
+
+            Select Case frm_01_MainAppForm.TheCulvert.Geometry.iNoOfCells
+                Case 1
+                    ' Same mapping as the long report: row index plus 1, so the short and long
+                    ' lists must line up with the grid rows.
+                    TheReport = _
+                        CType(frm_01_MainAppForm.TheCulvert.ShortDesignReports( _
+                                                                Me.dgv_SingleReinfData.CurrentRow.Index _
+                                                                + 1),  _
+                                                               cls_Report)
+
+                Case 2
+                    TheReport = _
+                        CType(frm_01_MainAppForm.TheCulvert.ShortDesignReports( _
+                                                                Me.dgv_TwinReinfData.CurrentRow.Index _
+                                                                + 1),  _
+                                                              cls_Report)
+                Case 3
+                    TheReport = _
+                        CType(frm_01_MainAppForm.TheCulvert.ShortDesignReports( _
+                                                                Me.dgv_TripleReinfData.CurrentRow.Index _
+                                                                + 1),  _
+                                                              cls_Report)
+            End Select
+            OpenReport(TheReport)
+        Catch ex As Exception
+            MsgBox("Run Auto Design first.", , "Auto Design Report")
+        End Try
+
+    End Sub
+
+End Class
