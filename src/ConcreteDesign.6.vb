@@ -38,7 +38,7 @@ Partial Module ConcreteDesign
         Dim n As Integer = MyMaterials.iModRatio()
         Dim beta1 As Double = MyMaterials.dblBeta1()
         Dim rho_balanced As Double = MyMaterials.dblRhoBalanced()
-        Dim phi_tension As Double = MyResistFactors.dblPhiTens()
+        Dim phi_tension As Double = MyResistFactors.dblPhiTens
 
         Dim MyStdFun As StdFun = New StdFun
         Dim MyCrackControl As cls_CrackControl = New cls_CrackControl
@@ -63,7 +63,7 @@ Partial Module ConcreteDesign
 
         '------------------------------------------------------
 
-        If MyCulvOptions.bIsReinfStressLimited() Then
+        If MyCulvOptions.bIsReinfStressLimited Then
             ' The limit is entered as a percentage of fy, so 60 with fy = 60 ksi gives 36 ksi.
             ' When it is not limited, fy itself still caps fs in the crack-control loop.
             dblFLim = (MyMaterials.dblReinfStressLimit() / 100) * MyMaterials.dblReinfYieldStr()
@@ -260,9 +260,9 @@ Partial Module ConcreteDesign
                                         dblSerMoment, _
                                         dblSerAxialForce)
 
-                    strReport = strReport & MyCrackControl.strReport()
+                    strReport = strReport & MyCrackControl.strReport
 
-                    If dblReinfSpacing > MyCrackControl.dblReqdSpacing() Then
+                    If dblReinfSpacing > MyCrackControl.dblReqdSpacing Then
                         strReport = strReport & "Spacing exceeds maximum.  Check next least-weight reinforcing size and spacing." & vbCrLf & vbCrLf
                         ' Raising the target just above the rejected area makes the next scan skip
                         ' this row and any later row with the same area.
@@ -278,7 +278,7 @@ Partial Module ConcreteDesign
                 Loop
 
                 strReport = strReport & "Spacing satisfies crack control requirements." & vbCrLf
-                If MyCulvOptions.bIsReinfStressLimited() Then
+                If MyCulvOptions.bIsReinfStressLimited Then
                     strReport = strReport & "fss satisfies service level stress limit (" & dblFLim.ToString("0.0") & " ksi)." & vbCrLf
                 End If
                 strReport = strReport & vbCrLf
@@ -370,7 +370,7 @@ Partial Module ConcreteDesign
         Dim fcPrime As Double = MyMaterials.dblConcCompStr()
         Dim fy As Double = MyMaterials.dblReinfYieldStr()
         Dim n As Integer = MyMaterials.iModRatio()
-        Dim phi_tension As Double = MyResistFactors.dblPhiTens()
+        Dim phi_tension As Double = MyResistFactors.dblPhiTens
 
         Dim MyStdFun As StdFun = New StdFun
         Dim MyCrackControl As cls_CrackControl = New cls_CrackControl
@@ -395,7 +395,7 @@ Partial Module ConcreteDesign
 
         Dim dblFLim As Double
 
-        If MyCulvOptions.bIsReinfStressLimited() Then
+        If MyCulvOptions.bIsReinfStressLimited Then
             dblFLim = (MyMaterials.dblReinfStressLimit() / 100) * MyMaterials.dblReinfYieldStr()
         Else
             dblFLim = MyMaterials.dblReinfYieldStr()
@@ -490,7 +490,7 @@ Partial Module ConcreteDesign
             ' The search begins at #4, so #3 is never chosen.
             iControlBarNum = 4
 
-            Do Until dblReinfSpacing <= MyCrackControl.dblReqdSpacing() And MyCrackControl.dblWorkingStress_fs() <= dblFLim
+            Do Until dblReinfSpacing <= MyCrackControl.dblReqdSpacing And MyCrackControl.dblWorkingStress_fs <= dblFLim
 
                 ' The required area per foot times 2s/12 is the steel needed in one 2s repeat. The
                 ' second bar must exceed that less the area of bar A. Example: 0.9 in.^2/ft at s =
@@ -538,14 +538,14 @@ Partial Module ConcreteDesign
                                     dblSerMoment, _
                                     dblSerAxialForce)
 
-                strReport = strReport & MyCrackControl.strReport()
+                strReport = strReport & MyCrackControl.strReport
 
-                If dblReinfSpacing > MyCrackControl.dblReqdSpacing() Then
+                If dblReinfSpacing > MyCrackControl.dblReqdSpacing Then
                     strReport = strReport & "Spacing exceeds maximum.  Check next reinforcing bar size." & vbCrLf & vbCrLf
                     ' Unlike the single-layer search, both failures just try the next larger bar;
                     ' the spacing stays fixed.
                     iControlBarNum = iControlBarNum + 1
-                ElseIf MyCrackControl.dblWorkingStress_fs() > dblFLim Then
+                ElseIf MyCrackControl.dblWorkingStress_fs > dblFLim Then
                     strReport = strReport & "fss exceeds service level stress limit (" & dblFLim.ToString("0.0") & " ksi)." & vbCrLf
                     iControlBarNum = iControlBarNum + 1
                 End If
@@ -553,7 +553,7 @@ Partial Module ConcreteDesign
             Loop
 
             strReport = strReport & "Spacing satisfies crack control requirements." & vbCrLf
-            If MyCulvOptions.bIsReinfStressLimited() Then
+            If MyCulvOptions.bIsReinfStressLimited Then
                 strReport = strReport & "fss satisfies service level stress limit (" & dblFLim.ToString("0.0") & " ksi)." & vbCrLf
                 strReport = strReport & "Check next least-weight reinforcing size and spacing." & vbCrLf & vbCrLf
             End If

@@ -52,7 +52,7 @@ Partial Module DesignCheck
         bStr2 = False
         iStr2Loc = 5
         ' Check live load type
-        For Each DummyLLRF In frm_01_MainAppForm.TheCulvert.VehicleList()
+        For Each DummyLLRF In frm_01_MainAppForm.TheCulvert.VehicleList
             ' The first live-load item that is not a code vehicle switches on the Strength II
             ' rows; later items are not examined.
             If DummyLLRF.bIsLiveLoadItem = True And DummyLLRF.bIsCodeVehicle = False Then

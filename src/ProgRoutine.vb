@@ -7,17 +7,17 @@ Public Class ProgRoutine
     Function Output(ByRef MyStructAnalysis As cls_StructAnalysis, ByVal CulvSecForces As cls_SectionForces)
         Dim iNoOfJoints As Integer
 
-        Dim dblSecForcesDC(,) As Double
-        Dim dblSecForcesDW(,) As Double
-        Dim dblSecForcesEV(,) As Double
-        Dim dblSecForcesEH(,) As Double
-        Dim dblSecForcesWA(,) As Double
-        Dim dblSecForcesLS(,) As Double
-        Dim dblSecForcesStr(,) As Double
-        Dim dblSecForcesSer1a(,) As Double
+        Dim dblSecForcesDC(,,) As Double
+        Dim dblSecForcesDW(,,) As Double
+        Dim dblSecForcesEV(,,) As Double
+        Dim dblSecForcesEH(,,) As Double
+        Dim dblSecForcesWA(,,) As Double
+        Dim dblSecForcesLS(,,) As Double
+        Dim dblSecForcesStr(,,,) As Double
+        Dim dblSecForcesSer1a(,,,) As Double
         Dim dblSecForcesStr1(,,,) As Double
         Dim dblSecForcesSer1(,,,) As Double
-        Dim dblSecForcesStr2(,) As Double
+        Dim dblSecForcesStr2(,,,) As Double
         Dim dblSecForcesLLTruck(,,,) As Double
         Dim dblSecForcesLLIMCode(,,,) As Double
 

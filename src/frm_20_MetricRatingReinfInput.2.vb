@@ -143,8 +143,8 @@ Partial Public Class frm_20_MetricRatingReinfInput
     Public Sub frm_20_MetricRatingReinfInput_LoadValues()
 
         With frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner
-            cbo_Slab_Top_Corner_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Slab_Top_Corner_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Slab_Top_Corner_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Slab_Top_Corner_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ' Math.Round with no mode uses banker's rounding, so an exact .5 mm goes to the even
             ' neighbour (for example 152.5 becomes 152). The Double result is then converted to
             ' text implicitly.
@@ -154,16 +154,16 @@ Partial Public Class frm_20_MetricRatingReinfInput
         End With
 
         With frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall
-            cbo_Slab_Top_Wall_Lt_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Slab_Top_Wall_Lt_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Slab_Top_Wall_Lt_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Slab_Top_Wall_Lt_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Slab_Top_Wall_Lt_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Slab_Top_Wall_Lt_Eff_Flex.Text = .dblFlexEff
             ntxt_Slab_Top_Wall_Lt_Eff_Shear.Text = .dblShearEff
         End With
 
         With frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall
-            cbo_Slab_Top_Wall_Rt_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Slab_Top_Wall_Rt_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Slab_Top_Wall_Rt_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Slab_Top_Wall_Rt_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Slab_Top_Wall_Rt_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Slab_Top_Wall_Rt_Eff_Flex.Text = .dblFlexEff
             ntxt_Slab_Top_Wall_Rt_Eff_Shear.Text = .dblShearEff
@@ -172,48 +172,48 @@ Partial Public Class frm_20_MetricRatingReinfInput
         ' The bottom slab locations show no shear efficiency control, so only bars, spacing and
         ' flexure efficiency appear here.
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt
-            cbo_Slab_Btm_Ext_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Slab_Btm_Ext_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Slab_Btm_Ext_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Slab_Btm_Ext_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Slab_Btm_Ext_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Slab_Btm_Ext_Eff_Flex.Text = .dblFlexEff
         End With
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt
-            cbo_Slab_Btm_Int_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Slab_Btm_Int_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Slab_Btm_Int_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Slab_Btm_Int_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Slab_Btm_Int_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Slab_Btm_Int_Eff_Flex.Text = .dblFlexEff
         End With
 
         With frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner
-            cbo_Floor_Btm_Corner_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Floor_Btm_Corner_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Floor_Btm_Corner_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Floor_Btm_Corner_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Floor_Btm_Corner_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Floor_Btm_Corner_Eff_Flex.Text = .dblFlexEff
             ntxt_Floor_Btm_Corner_Eff_Shear.Text = .dblShearEff
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall
-            cbo_Floor_Btm_Wall_Lt_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Floor_Btm_Wall_Lt_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Floor_Btm_Wall_Lt_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Floor_Btm_Wall_Lt_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Floor_Btm_Wall_Lt_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Floor_Btm_Wall_Lt_Eff_Flex.Text = .dblFlexEff
             ntxt_Floor_Btm_Wall_Lt_Eff_Shear.Text = .dblShearEff
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall
-            cbo_Floor_Btm_Wall_Rt_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Floor_Btm_Wall_Rt_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Floor_Btm_Wall_Rt_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Floor_Btm_Wall_Rt_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Floor_Btm_Wall_Rt_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Floor_Btm_Wall_Rt_Eff_Flex.Text = .dblFlexEff
             ntxt_Floor_Btm_Wall_Rt_Eff_Shear.Text = .dblShearEff
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopExt
-            cbo_Floor_Top_Ext_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Floor_Top_Ext_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Floor_Top_Ext_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Floor_Top_Ext_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Floor_Top_Ext_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Floor_Top_Ext_Eff_Flex.Text = .dblFlexEff
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopInt
-            cbo_Floor_Top_Int_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_Floor_Top_Int_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_Floor_Top_Int_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_Floor_Top_Int_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_Floor_Top_Int_Spa.Text = Math.Round(.dblSpa * 25.4)
             ntxt_Floor_Top_Int_Eff_Flex.Text = .dblFlexEff
         End With
@@ -221,25 +221,25 @@ Partial Public Class frm_20_MetricRatingReinfInput
         ' Wall locations show only bar sizes and spacing. Their efficiencies are set by Restore
         ' Defaults but are never displayed on this form.
         With frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner
-            cbo_ExtWall_TopCorner_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_ExtWall_TopCorner_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_ExtWall_TopCorner_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_ExtWall_TopCorner_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_ExtWall_TopCorner_Spa.Text = Math.Round(.dblSpa * 25.4)
         End With
 
         With frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner
-            cbo_ExtWall_BtmCorner_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_ExtWall_BtmCorner_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_ExtWall_BtmCorner_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_ExtWall_BtmCorner_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_ExtWall_BtmCorner_Spa.Text = Math.Round(.dblSpa * 25.4)
         End With
         With frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight
-            cbo_ExtWall_MidHeight_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_ExtWall_MidHeight_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_ExtWall_MidHeight_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_ExtWall_MidHeight_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_ExtWall_MidHeight_Spa.Text = Math.Round(.dblSpa * 25.4)
         End With
 
         With frm_01_MainAppForm.TheCulvert.IntWallRating
-            cbo_IntWall_Bar1.SelectedItem = ConvertBarToMetric(.strBar1)
-            cbo_IntWall_Bar2.SelectedItem = ConvertBarToMetric(.strBar2)
+            cbo_IntWall_Bar1.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar1)
+            cbo_IntWall_Bar2.SelectedItem = MyStdFun.ConvertBarToMetric(.strBar2)
             ntxt_IntWall_Spa.Text = Math.Round(.dblSpa * 25.4)
         End With
 

@@ -159,11 +159,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' is Nothing and that is what ConvertBarToEnglish receives.
     ''' </summary>
     Private Sub cbo_Slab_Btm_Ext_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Btm_Ext_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar1 = ConvertBarToEnglish(cbo_Slab_Btm_Ext_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Btm_Ext_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Slab_Btm_Ext_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Btm_Ext_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar2 = ConvertBarToEnglish(cbo_Slab_Btm_Ext_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Btm_Ext_Bar2.SelectedItem)
     End Sub
 
     ''' <summary>
@@ -191,11 +191,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' SlabRatingBtmInt remains after they are disabled.
     ''' </summary>
     Private Sub cbo_Slab_Btm_Int_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Btm_Int_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar1 = ConvertBarToEnglish(cbo_Slab_Btm_Int_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Btm_Int_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Slab_Btm_Int_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Btm_Int_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar2 = ConvertBarToEnglish(cbo_Slab_Btm_Int_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Btm_Int_Bar2.SelectedItem)
     End Sub
 
     ''' <summary>
@@ -219,11 +219,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' on the cell count.
     ''' </summary>
     Private Sub cbo_Slab_Top_Corner_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Top_Corner_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar1 = ConvertBarToEnglish(cbo_Slab_Top_Corner_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Top_Corner_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Slab_Top_Corner_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Top_Corner_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar2 = ConvertBarToEnglish(cbo_Slab_Top_Corner_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Top_Corner_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Slab_Top_Corner_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Slab_Top_Corner_Spa.LostFocus
@@ -246,11 +246,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' The left-wall top joint is enabled for 2 and 3 cells.
     ''' </summary>
     Private Sub cbo_Slab_Top_Wall_Lt_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Top_Wall_Lt_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar1 = ConvertBarToEnglish(cbo_Slab_Top_Wall_Lt_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Top_Wall_Lt_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Slab_Top_Wall_Lt_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Top_Wall_Lt_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar2 = ConvertBarToEnglish(cbo_Slab_Top_Wall_Lt_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Top_Wall_Lt_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Slab_Top_Wall_Lt_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Slab_Top_Wall_Lt_Spa.LostFocus
@@ -270,11 +270,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' keeps any values set before the controls were disabled.
     ''' </summary>
     Private Sub cbo_Slab_Top_Wall_Rt_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Top_Wall_Rt_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar1 = ConvertBarToEnglish(cbo_Slab_Top_Wall_Rt_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Top_Wall_Rt_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Slab_Top_Wall_Rt_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Slab_Top_Wall_Rt_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar2 = ConvertBarToEnglish(cbo_Slab_Top_Wall_Rt_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Slab_Top_Wall_Rt_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Slab_Top_Wall_Rt_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Slab_Top_Wall_Rt_Spa.LostFocus
@@ -298,11 +298,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' cell count.
     ''' </summary>
     Private Sub cbo_Floor_Top_Ext_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Top_Ext_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar1 = ConvertBarToEnglish(cbo_Floor_Top_Ext_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Top_Ext_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Floor_Top_Ext_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Top_Ext_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar2 = ConvertBarToEnglish(cbo_Floor_Top_Ext_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Top_Ext_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Floor_Top_Ext_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Floor_Top_Ext_Spa.LostFocus
@@ -318,11 +318,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' when the controls are disabled.
     ''' </summary>
     Private Sub cbo_Floor_Top_Int_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Top_Int_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar1 = ConvertBarToEnglish(cbo_Floor_Top_Int_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Top_Int_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Floor_Top_Int_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Top_Int_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar2 = ConvertBarToEnglish(cbo_Floor_Top_Int_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Top_Int_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Floor_Top_Int_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Floor_Top_Int_Spa.LostFocus
@@ -341,11 +341,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' UpdateGraphics never changes the bottom-corner controls.
     ''' </summary>
     Private Sub cbo_Floor_Btm_Corner_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Btm_Corner_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar1 = ConvertBarToEnglish(cbo_Floor_Btm_Corner_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Btm_Corner_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Floor_Btm_Corner_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Btm_Corner_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar2 = ConvertBarToEnglish(cbo_Floor_Btm_Corner_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Btm_Corner_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Floor_Btm_Corner_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Floor_Btm_Corner_Spa.LostFocus
@@ -365,11 +365,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' and 3 cells.
     ''' </summary>
     Private Sub cbo_Floor_Btm_Wall_Lt_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Btm_Wall_Lt_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar1 = ConvertBarToEnglish(cbo_Floor_Btm_Wall_Lt_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Btm_Wall_Lt_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Floor_Btm_Wall_Lt_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Btm_Wall_Lt_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar2 = ConvertBarToEnglish(cbo_Floor_Btm_Wall_Lt_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Btm_Wall_Lt_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Floor_Btm_Wall_Lt_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Floor_Btm_Wall_Lt_Spa.LostFocus
@@ -388,11 +388,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' The right-wall bottom joint is enabled only for 3 cells, matching the right-wall top joint.
     ''' </summary>
     Private Sub cbo_Floor_Btm_Wall_Rt_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Btm_Wall_Rt_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar1 = ConvertBarToEnglish(cbo_Floor_Btm_Wall_Rt_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Btm_Wall_Rt_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_Floor_Btm_Wall_Rt_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_Floor_Btm_Wall_Rt_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar2 = ConvertBarToEnglish(cbo_Floor_Btm_Wall_Rt_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_Floor_Btm_Wall_Rt_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_Floor_Btm_Wall_Rt_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_Floor_Btm_Wall_Rt_Spa.LostFocus
@@ -417,11 +417,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     ''' them.
     ''' </summary>
     Private Sub cbo_ExtWall_TopCorner_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_ExtWall_TopCorner_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar1 = ConvertBarToEnglish(cbo_ExtWall_TopCorner_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_ExtWall_TopCorner_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_ExtWall_TopCorner_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_ExtWall_TopCorner_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar2 = ConvertBarToEnglish(cbo_ExtWall_TopCorner_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_ExtWall_TopCorner_Bar2.SelectedItem)
     End Sub
 
     ''' <summary>
@@ -433,11 +433,11 @@ Partial Public Class frm_20_MetricRatingReinfInput
     End Sub
 
     Private Sub cbo_ExtWall_BtmCorner_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_ExtWall_BtmCorner_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar1 = ConvertBarToEnglish(cbo_ExtWall_BtmCorner_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_ExtWall_BtmCorner_Bar1.SelectedItem)
     End Sub
 
     Private Sub cbo_ExtWall_BtmCorner_Bar2_LostFocus(sender As Object, e As EventArgs) Handles cbo_ExtWall_BtmCorner_Bar2.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar2 = ConvertBarToEnglish(cbo_ExtWall_BtmCorner_Bar2.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar2 = MyStdFun.ConvertBarToEnglish(cbo_ExtWall_BtmCorner_Bar2.SelectedItem)
     End Sub
 
     Private Sub ntxt_ExtWall_BtmCorner_Spa_LostFocus(sender As Object, e As EventArgs) Handles ntxt_ExtWall_BtmCorner_Spa.LostFocus
@@ -445,7 +445,7 @@ Partial Public Class frm_20_MetricRatingReinfInput
     End Sub
 
     Private Sub cbo_ExtWall_MidHeight_Bar1_LostFocus(sender As Object, e As EventArgs) Handles cbo_ExtWall_MidHeight_Bar1.SelectedIndexChanged
-        frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar1 = ConvertBarToEnglish(cbo_ExtWall_MidHeight_Bar1.SelectedItem)
+        frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar1 = MyStdFun.ConvertBarToEnglish(cbo_ExtWall_MidHeight_Bar1.SelectedItem)
     End Sub
 
 #End Region

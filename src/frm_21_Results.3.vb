@@ -72,7 +72,7 @@ Partial Public Class frm_21_Results
                         .dblSpacing = dRow("a1 SP")
                         ' Length cells are held in feet-and-inches form and converted to inches
                         ' before storing.
-                        .iFullLength = ConvertFeetInchesToInches(dRow("a1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("a1 L"))
                     End With
                     With ReinfData.b1
                         .iBarSize = dRow("b1 SIZE")
@@ -102,7 +102,7 @@ Partial Public Class frm_21_Results
                     With ReinfData.k1
                         .iBarSize = dRow("k1 SIZE")
                         .dblSpacing = dRow("k1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k1 L"))
                         ' Diameter and area provided are derived only for k and m bars. The a, b,
                         ' e, f and 9-series bars carry only size, spacing and number or length.
                         .dblDiameter = BarDiameter(.iBarSize)
@@ -114,40 +114,40 @@ Partial Public Class frm_21_Results
                     With ReinfData.k2
                         .iBarSize = dRow("k2 SIZE")
                         .dblSpacing = dRow("k2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k2 L"))
                         ' In single-cell rows, k2 and m2 carry horizontal and vertical leg
                         ' lengths. In two- and three-cell rows, those leg columns belong to k4 and
                         ' m4, and k2 and m2 take an end dimension instead.
-                        .iHorizLegLength = ConvertFeetInchesToInches(dRow("k2 H"))
-                        .iVertLegLength = ConvertFeetInchesToInches(dRow("k2 V"))
+                        .iHorizLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("k2 H"))
+                        .iVertLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("k2 V"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k9
                         .iBarSize = dRow("k9 SIZE")
                         .dblSpacing = dRow("k9 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k9 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k9 L"))
                     End With
                     With ReinfData.m1
                         .iBarSize = dRow("m1 SIZE")
                         .dblSpacing = dRow("m1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m1 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m2
                         .iBarSize = dRow("m2 SIZE")
                         .dblSpacing = dRow("m2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m2 L"))
-                        .iHorizLegLength = ConvertFeetInchesToInches(dRow("m2 H"))
-                        .iVertLegLength = ConvertFeetInchesToInches(dRow("m2 V"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m2 L"))
+                        .iHorizLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("m2 H"))
+                        .iVertLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("m2 V"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m9
                         .iBarSize = dRow("m9 SIZE")
                         .dblSpacing = dRow("m9 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m9 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m9 L"))
                     End With
                     ' The current quantities are loaded so that DesignCheck starts from the values
                     ' shown in the grid. They are compared against its results after the check.
@@ -185,13 +185,13 @@ Partial Public Class frm_21_Results
                         .dblLastSpace = dRow("D")
                         .iBarSize = dRow("a1 SIZE")
                         .dblSpacing = dRow("a1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("a1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("a1 L"))
                     End With
                     With ReinfData.a2
                         .dblLastSpace = dRow("E")
                         .iBarSize = dRow("a2 SIZE")
                         .dblSpacing = dRow("a2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("a2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("a2 L"))
                     End With
                     With ReinfData.b1
                         .iBarSize = dRow("b1 SIZE")
@@ -226,7 +226,7 @@ Partial Public Class frm_21_Results
                     With ReinfData.k1
                         .iBarSize = dRow("k1 SIZE")
                         .dblSpacing = dRow("k1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k1 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
@@ -235,86 +235,86 @@ Partial Public Class frm_21_Results
                         ' In two-cell rows: k2←U, k7←W, m2←X, m7←Z. In three-cell rows: k2←T,
                         ' k3←R, k7←U, m2←W, m3←X, m7←Z. Do not copy these blocks between cases
                         ' without remapping.
-                        .iEndDim = ConvertFeetInchesToInches(dRow("U"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("U"))
                         .iBarSize = dRow("k2 SIZE")
                         .dblSpacing = dRow("k2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k2 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k4
                         .iBarSize = dRow("k4 SIZE")
                         .dblSpacing = dRow("k4 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k4 L"))
-                        .iHorizLegLength = ConvertFeetInchesToInches(dRow("k4 H"))
-                        .iVertLegLength = ConvertFeetInchesToInches(dRow("k4 V"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k4 L"))
+                        .iHorizLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("k4 H"))
+                        .iVertLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("k4 V"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k6
                         .iBarSize = dRow("k6 SIZE")
                         .dblSpacing = dRow("k6 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k6 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k6 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k7
                         ' k7 reads W here, but U in the three-cell case.
-                        .iEndDim = ConvertFeetInchesToInches(dRow("W"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("W"))
                         .iBarSize = dRow("k7 SIZE")
                         .dblSpacing = dRow("k7 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k7 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k7 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k9
                         .iBarSize = dRow("k9 SIZE")
                         .dblSpacing = dRow("k9 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k9 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k9 L"))
                     End With
                     With ReinfData.m1
                         .iBarSize = dRow("m1 SIZE")
                         .dblSpacing = dRow("m1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m1 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m2
-                        .iEndDim = ConvertFeetInchesToInches(dRow("X"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("X"))
                         .iBarSize = dRow("m2 SIZE")
                         .dblSpacing = dRow("m2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m2 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m4
                         .iBarSize = dRow("m4 SIZE")
                         .dblSpacing = dRow("m4 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m4 L"))
-                        .iHorizLegLength = ConvertFeetInchesToInches(dRow("m4 H"))
-                        .iVertLegLength = ConvertFeetInchesToInches(dRow("m4 V"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m4 L"))
+                        .iHorizLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("m4 H"))
+                        .iVertLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("m4 V"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m6
                         .iBarSize = dRow("m6 SIZE")
                         .dblSpacing = dRow("m6 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m6 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m6 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m7
-                        .iEndDim = ConvertFeetInchesToInches(dRow("Z"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("Z"))
                         .iBarSize = dRow("m7 SIZE")
                         .dblSpacing = dRow("m7 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m7 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m7 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m9
                         .iBarSize = dRow("m9 SIZE")
                         .dblSpacing = dRow("m9 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m9 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m9 L"))
                     End With
                     ReinfData.dblSlabConc = dRow("CONC SLAB")
                     ReinfData.dblFloorConc = dRow("CONC FLOOR")
@@ -351,13 +351,13 @@ Partial Public Class frm_21_Results
                         .dblLastSpace = dRow("D")
                         .iBarSize = dRow("a1 SIZE")
                         .dblSpacing = dRow("a1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("a1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("a1 L"))
                     End With
                     With ReinfData.a2
                         .dblLastSpace = dRow("E")
                         .iBarSize = dRow("a2 SIZE")
                         .dblSpacing = dRow("a2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("a2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("a2 L"))
                     End With
                     With ReinfData.b1
                         .iBarSize = dRow("b1 SIZE")
@@ -392,107 +392,107 @@ Partial Public Class frm_21_Results
                     With ReinfData.k1
                         .iBarSize = dRow("k1 SIZE")
                         .dblSpacing = dRow("k1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k1 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k2
                         ' T and R are used for end dimensions only in three-cell rows.
-                        .iEndDim = ConvertFeetInchesToInches(dRow("T"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("T"))
                         .iBarSize = dRow("k2 SIZE")
                         .dblSpacing = dRow("k2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k2 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k3
-                        .iEndDim = ConvertFeetInchesToInches(dRow("R"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("R"))
                         .iBarSize = dRow("k3 SIZE")
                         .dblSpacing = dRow("k3 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k3 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k3 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k4
                         .iBarSize = dRow("k4 SIZE")
                         .dblSpacing = dRow("k4 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k4 L"))
-                        .iHorizLegLength = ConvertFeetInchesToInches(dRow("k4 H"))
-                        .iVertLegLength = ConvertFeetInchesToInches(dRow("k4 V"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k4 L"))
+                        .iHorizLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("k4 H"))
+                        .iVertLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("k4 V"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k6
                         .iBarSize = dRow("k6 SIZE")
                         .dblSpacing = dRow("k6 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k6 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k6 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k7
-                        .iEndDim = ConvertFeetInchesToInches(dRow("U"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("U"))
                         .iBarSize = dRow("k7 SIZE")
                         .dblSpacing = dRow("k7 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k7 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k7 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.k9
                         .iBarSize = dRow("k9 SIZE")
                         .dblSpacing = dRow("k9 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("k9 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("k9 L"))
                     End With
                     With ReinfData.m1
                         .iBarSize = dRow("m1 SIZE")
                         .dblSpacing = dRow("m1 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m1 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m1 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m2
-                        .iEndDim = ConvertFeetInchesToInches(dRow("W"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("W"))
                         .iBarSize = dRow("m2 SIZE")
                         .dblSpacing = dRow("m2 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m2 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m2 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m3
-                        .iEndDim = ConvertFeetInchesToInches(dRow("X"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("X"))
                         .iBarSize = dRow("m3 SIZE")
                         .dblSpacing = dRow("m3 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m3 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m3 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m4
                         .iBarSize = dRow("m4 SIZE")
                         .dblSpacing = dRow("m4 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m4 L"))
-                        .iHorizLegLength = ConvertFeetInchesToInches(dRow("m4 H"))
-                        .iVertLegLength = ConvertFeetInchesToInches(dRow("m4 V"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m4 L"))
+                        .iHorizLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("m4 H"))
+                        .iVertLegLength = MyStdFun.ConvertFeetInchesToInches(dRow("m4 V"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m6
                         .iBarSize = dRow("m6 SIZE")
                         .dblSpacing = dRow("m6 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m6 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m6 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m7
-                        .iEndDim = ConvertFeetInchesToInches(dRow("Z"))
+                        .iEndDim = MyStdFun.ConvertFeetInchesToInches(dRow("Z"))
                         .iBarSize = dRow("m7 SIZE")
                         .dblSpacing = dRow("m7 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m7 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m7 L"))
                         .dblDiameter = BarDiameter(.iBarSize)
                         .dblAsProv = BarArea(.iBarSize) * 12.0 / .dblSpacing
                     End With
                     With ReinfData.m9
                         .iBarSize = dRow("m9 SIZE")
                         .dblSpacing = dRow("m9 SP")
-                        .iFullLength = ConvertFeetInchesToInches(dRow("m9 L"))
+                        .iFullLength = MyStdFun.ConvertFeetInchesToInches(dRow("m9 L"))
                     End With
                     ReinfData.dblSlabConc = dRow("CONC SLAB")
                     ReinfData.dblFloorConc = dRow("CONC FLOOR")

@@ -28,6 +28,6 @@ Partial Public Class frm_21_Results
     ''' At class level Dim makes this field Private, so only this class can reach it. It has no
     ''' initializer, so it holds the default value of its type until something assigns it.
     ''' </summary>
-    Dim MyStdFun As StdFun
+    Dim MyStdFun As New StdFun
 
 End Class
