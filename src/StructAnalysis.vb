@@ -1047,8 +1047,8 @@ Module StructAnalysis
 
         'create the instance of the values to be returned and write values
         Dim rtrnGetJointStiffness As New IxtaVan.cls_JointStiffness
-        ' dblMStiffWall holds the global-axis stiffness of every member, not only walls.
-        rtrnGetJointStiffness.dblMStiff = dblMStiffWall
+        ' dblMStiff holds each member's stiffness in its own local axes, as GetMemberEndForces uses it.
+        rtrnGetJointStiffness.dblMStiff = dblMStiff
         rtrnGetJointStiffness.dblTransfrom = dblTransfrom
         rtrnGetJointStiffness.dblJointStiff = dblJointStiff
         rtrnGetJointStiffness.iNoDOF = iNoDOF
