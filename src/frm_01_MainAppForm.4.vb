@@ -8,9 +8,11 @@ Partial Public Class frm_01_MainAppForm
         Dim MdiForm As Form
         Dim ChildForm As Control
 
-        MdiForm = ActiveControl
-        ChildForm = MdiForm.ActiveControl
-        RefocusCurrentControl(MdiForm, ChildForm)
+        MdiForm = ActiveMdiChild
+        If MdiForm IsNot Nothing Then
+            ChildForm = MdiForm.ActiveControl
+            RefocusCurrentControl(MdiForm, ChildForm)
+        End If
 
         ' Preferences are written before the save prompt, so they are kept even when the close is
         ' then cancelled.
