@@ -16,7 +16,7 @@ Partial Public Class frm_01_MainAppForm
 
         ' Preferences are written before the save prompt, so they are kept even when the close is
         ' then cancelled.
-        ProgPrefs.Save_Preferences("DornenixRCBoxware")
+        ProgPrefs.Save_Preferences("CulvertCalc")
         DiagResult = SaveFileDialog()
         Select Case DiagResult
             Case MsgBoxResult.Yes
