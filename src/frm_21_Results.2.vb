@@ -7,7 +7,7 @@ Partial Public Class frm_21_Results
 
     Public Sub frm_21_Results_Load _
     (sender As Object,
-    e As System.EventArgs)
+    e As System.EventArgs) Handles MyBase.Load
         frm_21_Results_LoadValues()
     End Sub
 
