@@ -686,10 +686,10 @@ Public Class frm_03_DesignGeometry
             'Sets the value of ExtWallThick then updates the model value
             If ntxt_ClearHeight.Text > 9 Then
                 ntxt_ExtWallThick.Text = Math.Floor(Val(ntxt_ClearHeight.Text))
-                frm_01_MainAppForm.TheCulvert.Geometry.dblExtWallThick = Math.Floor(Val(ntxt_ClearHeight.Text))
+                frm_01_MainAppForm.TheCulvert.Geometry.dblMinExtWallThick = Math.Floor(Val(ntxt_ClearHeight.Text))
             Else
                 ntxt_ExtWallThick.Text = 9
-                frm_01_MainAppForm.TheCulvert.Geometry.dblExtWallThick = 9
+                frm_01_MainAppForm.TheCulvert.Geometry.dblMinExtWallThick = 9
             End If
         Else
             ntxt_ExtWallThick.Enabled = True
