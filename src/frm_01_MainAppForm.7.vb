@@ -23,6 +23,7 @@ Partial Public Class frm_01_MainAppForm
                 .ntxt_FillInterFactor.Enabled = False
 
                 .ntxt_FillInterFactor.Text = 1.75
+                TheCulvert.Materials.dblFillInterFactor = 1.75
 
                 .lbl_LLDistCode.Enabled = False
 
@@ -69,6 +70,7 @@ Partial Public Class frm_01_MainAppForm
                 ' distribution flag is reset, so the flag reset below has the last word.
                 .cbo_FillInterFactor.SelectedIndex = TheCulvert.Materials.dblTempFillInterFactorIndex
                 .ntxt_FillInterFactor.Text = TheCulvert.Materials.dblTempFillInterFactor
+                If .cbo_FillInterFactor.SelectedIndex = 2 Then TheCulvert.Materials.dblFillInterFactor = TheCulvert.Materials.dblTempFillInterFactor
                 .lbl_FillInterFactorCbo.Enabled = True
                 .cbo_FillInterFactor.Enabled = True
                 ' The typed factor is editable only for entry 2. That is the same entry the locked
