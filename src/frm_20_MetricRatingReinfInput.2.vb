@@ -24,7 +24,7 @@ Partial Public Class frm_20_MetricRatingReinfInput
     Private Sub btn_RestoreDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_RestoreDefaults.Click
 
         With frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             ' Spacing is stored in inches: 5.91 × 25.4 = 150.114, which the form shows as 150 mm.
             ' Keep this value in inches, or the displayed default will be wrong by a factor of
@@ -34,14 +34,14 @@ Partial Public Class frm_20_MetricRatingReinfInput
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
@@ -51,13 +51,13 @@ Partial Public Class frm_20_MetricRatingReinfInput
         ' This location sets no shear efficiency default, so Restore Defaults leaves any existing
         ' shear value unchanged.
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
@@ -65,21 +65,21 @@ Partial Public Class frm_20_MetricRatingReinfInput
         End With
 
         With frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
@@ -88,13 +88,13 @@ Partial Public Class frm_20_MetricRatingReinfInput
         ' Like the bottom exterior slab location, this one resets only flexure and leaves shear
         ' efficiency as it was.
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopExt
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopInt
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
@@ -102,28 +102,28 @@ Partial Public Class frm_20_MetricRatingReinfInput
         End With
 
         With frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.IntWallRating
-            .strBar1 = "10M"
+            .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
