@@ -310,16 +310,15 @@ Partial Module FileIO
 
             Case "cls_ProjectInfo"                    ' Class 07
               Select Case child.Name
-                ' InnerXml returns the element content as markup. Characters the file stores as
-                ' entity escapes, such as &amp;, therefore arrive in these text fields still
-                ' escaped rather than decoded.
-                Case "strProjectNum" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strProjectNum = child.InnerXml
-                Case "strCounty" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strCounty = child.InnerXml
-                Case "strDesignNum" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignNum = child.InnerXml
-                Case "strRouteNum" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strRouteNum = child.InnerXml
-                Case "strFeatureCrossed" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strFeatureCrossed = child.InnerXml
-                Case "strDesignedBy" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignedBy = child.InnerXml
-                Case "strComments" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strComments = child.InnerXml
+                ' InnerText decodes entity escapes such as &amp;, so these text fields get back the
+                ' characters that were saved.
+                Case "strProjectNum" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strProjectNum = child.InnerText
+                Case "strCounty" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strCounty = child.InnerText
+                Case "strDesignNum" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignNum = child.InnerText
+                Case "strRouteNum" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strRouteNum = child.InnerText
+                Case "strFeatureCrossed" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strFeatureCrossed = child.InnerText
+                Case "strDesignedBy" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignedBy = child.InnerText
+                Case "strComments" : frm_01_MainAppForm.TheCulvert.ProjectInfo.strComments = child.InnerText
               End Select
 
             ' Each clsRatingReinf_ node fills one rating location from the same five element
@@ -330,8 +329,8 @@ Partial Module FileIO
                 ' The file element is named dblBar1 while the model field is strBar1, so the bar
                 ' is stored as the text found in the file. This same element-to-field mapping
                 ' repeats for every clsRatingReinf_ class below.
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.dblShearEff = child.InnerXml
@@ -339,8 +338,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_ExtWallMidHeight"                 ' Class 09
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.dblShearEff = child.InnerXml
@@ -348,8 +347,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_ExtWallTopCorner"                 ' Class 10
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.dblShearEff = child.InnerXml
@@ -357,8 +356,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_FloorBtmCorner"                 ' Class 11
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.dblShearEff = child.InnerXml
@@ -366,8 +365,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_FloorBtmLtWall"                 ' Class 12
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.dblShearEff = child.InnerXml
@@ -375,8 +374,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_FloorBtmRtWall"                 ' Class 13
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.dblShearEff = child.InnerXml
@@ -384,8 +383,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_FloorTopExt"                 ' Class 14
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.dblShearEff = child.InnerXml
@@ -393,8 +392,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_FloorTopInt"                 ' Class 15
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.dblShearEff = child.InnerXml
@@ -402,8 +401,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_IntWall"                 ' Class 16
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.IntWallRating.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.IntWallRating.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.IntWallRating.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.IntWallRating.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.IntWallRating.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.IntWallRating.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.IntWallRating.dblShearEff = child.InnerXml
@@ -411,8 +410,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_SlabBtmExt"                 ' Class 17
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.dblShearEff = child.InnerXml
@@ -420,8 +419,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_SlabBtmInt"                 ' Class 18
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.dblShearEff = child.InnerXml
@@ -429,8 +428,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_SlabTopCorner"                 ' Class 19
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.dblShearEff = child.InnerXml
@@ -438,8 +437,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_SlabTopLtWall"                 ' Class 20
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.dblShearEff = child.InnerXml
@@ -447,8 +446,8 @@ Partial Module FileIO
 
             Case "clsRatingReinf_SlabTopRtWall"                 ' Class 21
               Select Case child.Name
-                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar1 = child.InnerXml
-                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar2 = child.InnerXml
+                Case "dblBar1" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar1 = child.InnerText
+                Case "dblBar2" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar2 = child.InnerText
                 Case "dblSpa" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.dblSpa = child.InnerXml
                 Case "dblFlexEff" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.dblFlexEff = child.InnerXml
                 Case "dblShearEff" : frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.dblShearEff = child.InnerXml
@@ -466,11 +465,11 @@ Partial Module FileIO
             ' Enumerating the node walks the same child nodes as node.ChildNodes.
             For Each child As XmlNode In node  'Loop 2:  cls_ variables within each class or vehicle
               Select Case child.Name
-                Case "strVehicleName" : vehicle01.strVehicleName = child.InnerXml
+                Case "strVehicleName" : vehicle01.strVehicleName = child.InnerText
                 ' iNoOfAxles is stored as given and is not checked here against how many axle
                 ' elements follow.
                 Case "iNoOfAxles" : vehicle01.iNoOfAxles = child.InnerXml
-                Case "strVehicleType" : vehicle01.strVehicleType = child.InnerXml
+                Case "strVehicleType" : vehicle01.strVehicleType = child.InnerText
                 Case "bIsLiveLoadItem" : vehicle01.bIsLiveLoadItem = String2Boolean(child.InnerXml)
                 Case "bIsCodeVehicle" : vehicle01.bIsCodeVehicle = String2Boolean(child.InnerXml)
                 Case "bIsInternalVehicle" : vehicle01.bIsInternalVehicle = String2Boolean(child.InnerXml)

@@ -796,39 +796,37 @@ Partial Module FileIO
                                     End If
                             End Select
 
-                        ' Text fields are compared against InnerXml with no conversion. InnerXml
-                        ' returns the markup form, so a value containing &, < or > is seen as
-                        ' &amp;, &lt; or &gt;. The in-memory text matches only if it holds the
-                        ' same escaped form. VB string comparison treats Nothing and an empty
+                        ' Text fields are compared against InnerText with no conversion, so &, <
+                        ' and > compare as typed. VB string comparison treats Nothing and an empty
                         ' string as equal, so an unset field matches an empty element.
                         Case "cls_ProjectInfo"
                             Select Case FirstLevelNode.Name
                                 Case "strProjectNum"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strProjectNum <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strProjectNum <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "strCounty"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strCounty <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strCounty <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "strDesignNum"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignNum <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignNum <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "strRouteNum"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strRouteNum <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strRouteNum <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "strFeatureCrossed"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strFeatureCrossed <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strFeatureCrossed <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "strDesignedBy"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignedBy <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strDesignedBy <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "strComments"
-                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strComments <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ProjectInfo.strComments <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                             End Select
@@ -845,15 +843,14 @@ Partial Module FileIO
                                     ' The tags are named dblBar1 and dblBar2, but they pair with
                                     ' the string members strBar1 and strBar2 and are compared as
                                     ' raw text, not as numbers. A saved 5 and a held 5.0 count as
-                                    ' different, and the escaped markup form from InnerXml applies
-                                    ' as it does for the project info fields. dblSpa, dblFlexEff
+                                    ' different. dblSpa, dblFlexEff
                                     ' and dblShearEff go through CDbl like the other numeric
                                     ' fields.
-                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingBtmCorner.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -873,11 +870,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_ExtWallMidHeight"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingMidHeight.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -897,11 +894,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_ExtWallTopCorner"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.ExtWallRatingTopCorner.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -921,11 +918,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_FloorBtmCorner"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmCorner.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -945,11 +942,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_FloorBtmLtWall"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmLtWall.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -969,11 +966,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_FloorBtmRtWall"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingBtmRtWall.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -993,11 +990,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_FloorTopExt"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopExt.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1017,11 +1014,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_FloorTopInt"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.FloorRatingTopInt.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1041,11 +1038,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_IntWall"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.IntWallRating.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.IntWallRating.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.IntWallRating.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.IntWallRating.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1065,11 +1062,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_SlabBtmExt"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1089,11 +1086,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_SlabBtmInt"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1113,11 +1110,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_SlabTopCorner"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopCorner.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1137,11 +1134,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_SlabTopLtWall"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopLtWall.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1161,11 +1158,11 @@ Partial Module FileIO
                         Case "clsRatingReinf_SlabTopRtWall"
                             Select Case FirstLevelNode.Name
                                 Case "dblBar1"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar1 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar1 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblBar2"
-                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar2 <> FirstLevelNode.InnerXml Then
+                                    If frm_01_MainAppForm.TheCulvert.SlabRatingTopRtWall.strBar2 <> FirstLevelNode.InnerText Then
                                         Return True
                                     End If
                                 Case "dblSpa"
@@ -1205,10 +1202,8 @@ Partial Module FileIO
                                     ' an in-memory vehicle. The count rises once per matching
                                     ' pair, not once per saved entry. If two in-memory vehicles
                                     ' share a name, one saved entry under that name raises the
-                                    ' count by two. The name is read through InnerXml, so a name
-                                    ' holding &, < or > matches only if the in-memory string holds
-                                    ' the same escaped form.
-                                    If NextVehicle.strVehicleName = Packet.InnerXml Then
+                                    ' count by two.
+                                    If NextVehicle.strVehicleName = Packet.InnerText Then
                                         'Increment count of recognized vehicles
                                         iNoOfRecognizedVehicles = iNoOfRecognizedVehicles + 1
                                     Else
@@ -1235,9 +1230,9 @@ Partial Module FileIO
                                         Return True
                                     End If
                                 Case "strVehicleType"
-                                    ' The vehicle type is compared as raw InnerXml text, with no
+                                    ' The vehicle type is compared as raw text, with no
                                     ' trimming or conversion.
-                                    If NextVehicle.strVehicleType <> Packet.InnerXml Then
+                                    If NextVehicle.strVehicleType <> Packet.InnerText Then
                                         Return True
                                     End If
                                 Case "bIsLiveLoadItem"
