@@ -892,16 +892,17 @@ Public Class ProgRoutine
 
 
         '********************************************************* Loads *******************************************
+        ' The analysis runs before the input echo, which prints the soil-structure factor and
+        ' surcharge height it computes, and before any check, because every check reads the
+        ' SectionForces it produces.
+        PerformStructAnalysis(MyCulv)
+
         strTempTools = ReportWriter.GetInputEchoReport(MyCulv)
         strTempTools += ReportWriter.GetSignConvention()
         strTempShortTools = ReportWriter.GetInputEchoReport(MyCulv)
 
         ' GetTableSummary reads the AsProv and dbl_de values set above, so it must follow them.
         strTempShortTools += ReportWriter.GetTableSummary(MyCulv.Geometry, MyCulv.ReinfTable)
-
-        ' The analysis runs after the input echo and before any check, because every check reads
-        ' the SectionForces it produces.
-        PerformStructAnalysis(MyCulv)
 
         strTempTools += ReportWriter.GetStructuralAnalysisReport(MyCulv)
 
