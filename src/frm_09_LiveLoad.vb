@@ -341,12 +341,11 @@ Public Class frm_09_LiveLoad
     ''' <summary>
     ''' Each library vehicle is passed to AppendVehicleWithCheck against the current VehicleList,
     ''' and only the collection from the last call is returned. If the file yields no vehicles, the
-    ''' loop never runs and the empty collection created here is returned, which the caller assigns
-    ''' to VehicleList.
+    ''' loop never runs and the current VehicleList is returned unchanged.
     ''' </summary>
     Public Function AddLibraryToVehicleList(ByVal Fname) As Collection
 
-        Dim TempList As New Collection
+        Dim TempList As Collection = frm_01_MainAppForm.TheCulvert.VehicleList
         Dim Vehicle As cls_Vehicle
         Dim NewList As New Collection
 
