@@ -124,7 +124,7 @@ Partial Public Class frm_01_MainAppForm
         '
         Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem1, Me.EditToolStripMenuItem1, Me.ToolStripMenuItem9, Me.ModeToolStripMenuItem, Me.InputFormsToolStripMenuItem, Me.AnalysisAndResultsToolStripMenuItem, Me.ToolStripMenuItem1, Me.HelpToolStripMenuItem1})
         Me.MenuStrip.Location = New System.Drawing.Point(0, 0)
-        Me.MenuStrip.MdiWindowListItem = Me.WindowsMenu
+        Me.MenuStrip.MdiWindowListItem = Me.ToolStripMenuItem1
         Me.MenuStrip.Name = "MenuStrip"
         Me.MenuStrip.Size = New System.Drawing.Size(1207, 24)
         Me.MenuStrip.TabIndex = 5
