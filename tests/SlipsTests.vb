@@ -20,10 +20,7 @@ Public Class MainFormSlipsTests
         Dim f As New frm_01_MainAppForm
         SaveSetting("CulvertCalc", "ProgPreferences", "ReportPath", AppDomain.CurrentDomain.BaseDirectory)
         f.ProgPrefs.ReportPath = IO.Path.GetTempPath()
-        Try
-            CloseMainForm(f)
-        Catch ex As TargetInvocationException
-        End Try
+        CloseMainForm(f)
         Assert.Equal(IO.Path.GetTempPath(), GetSetting("CulvertCalc", "ProgPreferences", "ReportPath", ""))
     End Sub
 
@@ -104,6 +101,7 @@ Public Class FileIOSlipsTests
         FileIO.ReadInputParameters(file)
         Assert.Equal("x < y & z", m.TheCulvert.ProjectInfo.strComments)
         Assert.Equal("T&T", m.TheCulvert.VehicleList("A&B <1>").strVehicleType)
+        IO.File.Delete(file)
     End Sub
 End Class
 
@@ -127,6 +125,7 @@ Public Class LiveLoadSlipsTests
         m.TheCulvert = New Classes
         m.TheCulvert.VehicleList.Add(New cls_Vehicle With {.strVehicleName = "HL93 Truck"}, "HL93 Truck")
         Dim l = IxtaVan.My.MyProject.Forms.frm_09_LiveLoad.AddLibraryToVehicleList(file)
+        IO.File.Delete(file)
         Assert.Equal(1, l.Count)
     End Sub
 End Class
