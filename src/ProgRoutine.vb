@@ -69,6 +69,7 @@ Public Class ProgRoutine
             For i = 0 To MyVehicle.iNoOfAxles - 1
                 MyVehicle.dblAxleWeights(i) = MyVehicle.dblAxleWeightsIO(i)
             Next i
+            MyVehicle.dblTotalWt = MyVehicle.dblAxleWeights.Sum()
             For i = 0 To MyVehicle.iNoOfAxles - 2
                 ' Axle spacing goes from feet to inches: 14 ft becomes 168 in.
                 MyVehicle.dblAxleSpacing(i) = MyVehicle.dblAxleSpacingIO(i) * 12.0#
