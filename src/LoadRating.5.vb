@@ -162,8 +162,8 @@ Partial Module LoadRating
                 StrEH(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesEH(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesEH(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
                 StrLS(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesLS(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesLS(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
                 StrLLIM(2, 0) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySecForcesLLIM(0, CInt(Math.Floor(StrCritLoc * 10)), 2, 0), MySecForcesLLIM(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2, 0))
-                ' Negative moment puts the top steel in tension: negative effects take the Max factor,
-                ' and only negative LS and live load (envelope column 0) are counted.
+                ' Negative moment puts the top steel in tension: negative effects take the Max
+                ' factor, and only negative LS and live load (envelope column 0) are counted.
                 If StrDC(2) < 0 Then StrFacDC(2) = GamDCMax * StrDC(2) Else StrFacDC(2) = GamDCMin * StrDC(2)
                 If StrDW(2) < 0 Then StrFacDW(2) = GamDWMax * StrDW(2) Else StrFacDW(2) = GamDWMin * StrDW(2)
                 If StrEV(2) < 0 Then StrFacEV(2) = GamEVMax * StrEV(2) Else StrFacEV(2) = GamEVMin * StrEV(2)
@@ -283,7 +283,8 @@ Partial Module LoadRating
                 If Not MyCulvOptions.bIsShearCapacityExcluded Then
                     ' Near the exterior wall the slab carries positive shear (envelope column 1). The
                     ' critical section is located with the top (corner) steel's dv under LRFR and de
-                    ' under LFR. Each layer's area is scaled by its own dblShearEff.
+                    ' under LFR. Each layer's area is scaled by its own dblShearEff. As in the floor,
+                    ' the wall steel counts both bars and the midspan steel strBar1 only.
                     StrReport &= "*** Slab - Rating for Shear Capacity of Slab Near Exterior Wall ***" & vbCrLf & vbCrLf
                     StrTopEffDepth = MyGeometry.dblSlabThick - MyConcreteCover.dblEdgeClTopOfSlab - Math.Max(RatingBarDiameter(MyTopCornerReinf.strBar1), RatingBarDiameter(MyTopCornerReinf.strBar2)) / 2
                     StrTopSteelArea = (RatingBarArea(MyTopCornerReinf.strBar1) + RatingBarArea(MyTopCornerReinf.strBar2)) * 12 / MyTopCornerReinf.dblSpa
@@ -431,8 +432,6 @@ Partial Module LoadRating
                 StrSlabThick = MyGeometry.dblSlabThick - MyGeometry.dblIntegralWearThick
                 StrCritLoc = CDbl(MyStdFun.FindCritPt(MyGeometry, MyCulvOptions, MyStructAnalysis, StrSlabThick, 0, "Slab - Corner - Flexure"))
                 StrTopSteelArea = MyTopCornerReinf.dblFlexEff / 100 * (RatingBarArea(MyTopCornerReinf.strBar1) + RatingBarArea(MyTopCornerReinf.strBar2)) * 12 / MyTopCornerReinf.dblSpa
-                ' The top depth is taken from the full slab thickness, as in the design check: the
-                ' top cover is measured from the top of the slab, wearing surface included.
                 StrTopEffDepth = MyGeometry.dblSlabThick - MyConcreteCover.dblEdgeClTopOfSlab - Math.Max(RatingBarDiameter(MyTopCornerReinf.strBar1), RatingBarDiameter(MyTopCornerReinf.strBar2)) / 2
                 StrPhiCornerMoment = ConcreteDesign.GetMomentCapacity(StrTopSteelArea, StrTopEffDepth, 12, MyResistFactors, MyMaterials)
                 StrDC(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesDC(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesDC(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
@@ -441,8 +440,6 @@ Partial Module LoadRating
                 StrEH(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesEH(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesEH(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
                 StrLS(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesLS(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesLS(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
                 StrLLIM(2, 0) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySecForcesLLIM(0, CInt(Math.Floor(StrCritLoc * 10)), 2, 0), MySecForcesLLIM(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2, 0))
-                ' Negative moment puts the top steel in tension: negative effects take the Max factor,
-                ' and only negative LS and live load (envelope column 0) are counted.
                 If StrDC(2) < 0 Then StrFacDC(2) = GamDCMax * StrDC(2) Else StrFacDC(2) = GamDCMin * StrDC(2)
                 If StrDW(2) < 0 Then StrFacDW(2) = GamDWMax * StrDW(2) Else StrFacDW(2) = GamDWMin * StrDW(2)
                 If StrEV(2) < 0 Then StrFacEV(2) = GamEVMax * StrEV(2) Else StrFacEV(2) = GamEVMin * StrEV(2)
@@ -761,8 +758,8 @@ Partial Module LoadRating
 
                 '---------- Shear near interior wall ----------
                 If Not MyCulvOptions.bIsShearCapacityExcluded Then
-                    ' Left of the interior wall the slab carries negative shear (envelope column 0), so
-                    ' the magnitude of Vu is passed to the capacity.
+                    ' Left of the interior wall the slab carries negative shear (envelope column 0),
+                    ' so the magnitude of Vu is passed to the capacity.
                     StrReport &= "*** Slab - Rating for Shear Capacity of Slab Near Interior Wall ***" & vbCrLf & vbCrLf
                     StrTopEffDepth = MyGeometry.dblSlabThick - MyConcreteCover.dblEdgeClTopOfSlab - Math.Max(RatingBarDiameter(MyTopLtWallReinf.strBar1), RatingBarDiameter(MyTopLtWallReinf.strBar2)) / 2
                     StrTopSteelArea = (RatingBarArea(MyTopLtWallReinf.strBar1) + RatingBarArea(MyTopLtWallReinf.strBar2)) * 12 / MyTopLtWallReinf.dblSpa
@@ -913,8 +910,6 @@ Partial Module LoadRating
                 StrSlabThick = MyGeometry.dblSlabThick - MyGeometry.dblIntegralWearThick
                 StrCritLoc = CDbl(MyStdFun.FindCritPt(MyGeometry, MyCulvOptions, MyStructAnalysis, StrSlabThick, 0, "Slab - Corner - Flexure"))
                 StrTopSteelArea = MyTopCornerReinf.dblFlexEff / 100 * (RatingBarArea(MyTopCornerReinf.strBar1) + RatingBarArea(MyTopCornerReinf.strBar2)) * 12 / MyTopCornerReinf.dblSpa
-                ' The top depth is taken from the full slab thickness, as in the design check: the
-                ' top cover is measured from the top of the slab, wearing surface included.
                 StrTopEffDepth = MyGeometry.dblSlabThick - MyConcreteCover.dblEdgeClTopOfSlab - Math.Max(RatingBarDiameter(MyTopCornerReinf.strBar1), RatingBarDiameter(MyTopCornerReinf.strBar2)) / 2
                 StrPhiCornerMoment = ConcreteDesign.GetMomentCapacity(StrTopSteelArea, StrTopEffDepth, 12, MyResistFactors, MyMaterials)
                 StrDC(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesDC(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesDC(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
@@ -923,8 +918,6 @@ Partial Module LoadRating
                 StrEH(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesEH(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesEH(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
                 StrLS(2) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySectionForces.dblSecForcesLS(0, CInt(Math.Floor(StrCritLoc * 10)), 2), MySectionForces.dblSecForcesLS(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2))
                 StrLLIM(2, 0) = MyStdFun.Interpolate(StrCritLoc, Math.Floor(StrCritLoc * 10) / 10, Math.Ceiling(StrCritLoc * 10) / 10, MySecForcesLLIM(0, CInt(Math.Floor(StrCritLoc * 10)), 2, 0), MySecForcesLLIM(0, CInt(Math.Ceiling(StrCritLoc * 10)), 2, 0))
-                ' Negative moment puts the top steel in tension: negative effects take the Max factor,
-                ' and only negative LS and live load (envelope column 0) are counted.
                 If StrDC(2) < 0 Then StrFacDC(2) = GamDCMax * StrDC(2) Else StrFacDC(2) = GamDCMin * StrDC(2)
                 If StrDW(2) < 0 Then StrFacDW(2) = GamDWMax * StrDW(2) Else StrFacDW(2) = GamDWMin * StrDW(2)
                 If StrEV(2) < 0 Then StrFacEV(2) = GamEVMax * StrEV(2) Else StrFacEV(2) = GamEVMin * StrEV(2)
@@ -1512,8 +1505,8 @@ Partial Module LoadRating
 
                 '---------- Shear near interior wall in interior span ----------
                 If Not MyCulvOptions.bIsShearCapacityExcluded Then
-                    ' Right of the interior wall the slab carries positive shear (envelope column 1) on
-                    ' member 1; the bottom steel there is the interior span's MyBtmIntReinf.
+                    ' Right of the interior wall the slab carries positive shear (envelope column 1)
+                    ' on member 1; the bottom steel there is the interior span's MyBtmIntReinf.
                     StrReport &= "*** Slab - Rating for Shear Capacity of Slab Near Int. Wall in Int. Span ***" & vbCrLf & vbCrLf
                     StrTopEffDepth = MyGeometry.dblSlabThick - MyConcreteCover.dblEdgeClTopOfSlab - Math.Max(RatingBarDiameter(MyTopRtWallReinf.strBar1), RatingBarDiameter(MyTopRtWallReinf.strBar2)) / 2
                     StrTopSteelArea = (RatingBarArea(MyTopRtWallReinf.strBar1) + RatingBarArea(MyTopRtWallReinf.strBar2)) * 12 / MyTopRtWallReinf.dblSpa
