@@ -306,9 +306,11 @@ Partial Public Module Loads
                 dblOffset(iAxle) = dblOffset(iAxle - 1) + dblSpacing(iAxle - 1)
             Next iAxle
 
-            Dim iNoOfSteps As Integer = CInt(Math.Ceiling((dblRoofLength + dblPatchLength + dblOffset(iNoOfAxles - 1)) / dblStep))
-            For iStep = 0 To iNoOfSteps
-                Dim dblLead As Double = -0.5 * dblPatchLength + iStep * dblStep
+            ' The lead axle steps on a grid through the roof centre, so the positions are symmetric
+            ' about it and whole-foot axle spacings land on the same grid (shared unit responses).
+            Dim dblReach As Double = 0.5 * (dblRoofLength + dblPatchLength)
+            For iStep = CInt(Math.Floor(-dblReach / dblStep)) To CInt(Math.Ceiling((dblReach + dblOffset(iNoOfAxles - 1)) / dblStep))
+                Dim dblLead As Double = 0.5 * dblRoofLength + iStep * dblStep
                 iNoOfGroups = 0
                 Dim iAxle As Integer = 0
                 Do While iAxle < iNoOfAxles
