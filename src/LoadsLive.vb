@@ -259,7 +259,8 @@ Partial Public Module Loads
             ' the lane load); the Std. Spec. has no such factor for one lane, so 1.0 in LFR.
             dblMultiplePresence = If(bIsLFR, 1.0#, 1.2)
 
-            ' The fill depth is taken from the surface to the top of the roof, pavement included.
+            ' [choice] The depth spread through is dblFillDepth as entered, the depth the live-load
+            ' gating and the impact rule also use; the pavement is not added to it.
             If dblFill >= 24.0# Then
                 ' [choice] LRFD 3.6.1.2.6 (LFR: Std. Spec. 3.30, a square of 1.75 H, no tire patch):
                 ' each wheel spreads over (Wt + LLDF·H) × (Lt + LLDF·H). The 8th edition (2013
