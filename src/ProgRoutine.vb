@@ -156,6 +156,7 @@ Public Class ProgRoutine
                 MyCulv.Geometry.dblFloorThick = MyCulv.Geometry.dblMinFloorThick
                 MyCulv.Geometry.dblExtWallThick = MyCulv.Geometry.dblMinExtWallThick
                 MyCulv.Geometry.dblIntWallThick = MyCulv.Geometry.dblMinIntWallThick
+                MyCulv.ReinfTable = New cls_ReinfTable
                 PerformDesign(MyCulv, i)
 
                 ' Grid rows use the same index as the report key. An iNoOfCells outside 1 to 3
@@ -178,6 +179,7 @@ Public Class ProgRoutine
             MyCulv.Geometry.dblFloorThick = MyCulv.Geometry.dblMinFloorThick
             MyCulv.Geometry.dblExtWallThick = MyCulv.Geometry.dblMinExtWallThick
             MyCulv.Geometry.dblIntWallThick = MyCulv.Geometry.dblMinIntWallThick
+            MyCulv.ReinfTable = New cls_ReinfTable
             PerformDesign(MyCulv, i)
             Select Case MyCulv.Geometry.iNoOfCells
                 Case 1 : frm_21_Results.Select_And_Populate_Single(i)
