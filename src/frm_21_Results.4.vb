@@ -50,7 +50,7 @@ Partial Public Class frm_21_Results
     ''' Writes the report text to the report folder under the report's own name, then opens that
     ''' file in Notepad.
     ''' </summary>
-    Private Sub OpenReport(ByVal MyReport As cls_Report)
+    Friend Sub OpenReport(ByVal MyReport As cls_Report)
         ' Opens and displays a Design Check Report in notepad
 
         Dim FullReportName As String
