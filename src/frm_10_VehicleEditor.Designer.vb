@@ -81,16 +81,6 @@ Partial Class frm_10_VehicleEditor
         Me.lbl_NoOfAxles.TabIndex = 8
         Me.lbl_NoOfAxles.Text = "Number of Axles"
         '
-        'nud_NoOfAxles
-        '
-        Me.nud_NoOfAxles.Location = New System.Drawing.Point(110, 67)
-        Me.nud_NoOfAxles.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
-        Me.nud_NoOfAxles.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.nud_NoOfAxles.Name = "nud_NoOfAxles"
-        Me.nud_NoOfAxles.Size = New System.Drawing.Size(50, 20)
-        Me.nud_NoOfAxles.TabIndex = 2
-        Me.nud_NoOfAxles.Value = New Decimal(New Integer() {1, 0, 0, 0})
-        '
         'dgv_Axles
         '
         Me.dgv_Axles.AllowUserToAddRows = False
@@ -125,6 +115,16 @@ Partial Class frm_10_VehicleEditor
         Me.col_Spacing.Name = "col_Spacing"
         Me.col_Spacing.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.col_Spacing.Width = 140
+        '
+        'nud_NoOfAxles
+        '
+        Me.nud_NoOfAxles.Location = New System.Drawing.Point(110, 67)
+        Me.nud_NoOfAxles.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.nud_NoOfAxles.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nud_NoOfAxles.Name = "nud_NoOfAxles"
+        Me.nud_NoOfAxles.Size = New System.Drawing.Size(50, 20)
+        Me.nud_NoOfAxles.TabIndex = 2
+        Me.nud_NoOfAxles.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'btn_Save
         '
