@@ -23,7 +23,6 @@ Partial Class frm_23_About
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lbl_Title = New System.Windows.Forms.Label()
-        Me.lbl_Description = New System.Windows.Forms.Label()
         Me.btn_Close = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -37,18 +36,10 @@ Partial Class frm_23_About
         Me.lbl_Title.TabIndex = 1
         Me.lbl_Title.Text = "Title"
         '
-        'lbl_Description
-        '
-        Me.lbl_Description.Location = New System.Drawing.Point(12, 45)
-        Me.lbl_Description.Name = "lbl_Description"
-        Me.lbl_Description.Size = New System.Drawing.Size(336, 40)
-        Me.lbl_Description.TabIndex = 2
-        Me.lbl_Description.Text = "Description"
-        '
         'btn_Close
         '
         Me.btn_Close.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btn_Close.Location = New System.Drawing.Point(273, 95)
+        Me.btn_Close.Location = New System.Drawing.Point(273, 50)
         Me.btn_Close.Name = "btn_Close"
         Me.btn_Close.Size = New System.Drawing.Size(75, 23)
         Me.btn_Close.TabIndex = 0
@@ -60,9 +51,8 @@ Partial Class frm_23_About
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btn_Close
-        Me.ClientSize = New System.Drawing.Size(360, 130)
+        Me.ClientSize = New System.Drawing.Size(360, 85)
         Me.Controls.Add(Me.btn_Close)
-        Me.Controls.Add(Me.lbl_Description)
         Me.Controls.Add(Me.lbl_Title)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
@@ -74,7 +64,6 @@ Partial Class frm_23_About
 
     End Sub
     Friend WithEvents lbl_Title As System.Windows.Forms.Label
-    Friend WithEvents lbl_Description As System.Windows.Forms.Label
     Friend WithEvents btn_Close As System.Windows.Forms.Button
 
 End Class
