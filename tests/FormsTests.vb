@@ -33,6 +33,7 @@ Public Class FormsTests
         Assert.Equal({"&1 /p/d.rcb", "&2 /p/c.rcb", "&3 /P/A.RCB", "", "Exit"}, MenuTexts(Menu2))
         Assert.Equal(MenuTexts(Menu2), MenuTexts(Menu1))
         Assert.Equal("/P/A.RCB", Opened)
+        DeleteSetting("IxtaVanFormsTest")
     End Sub
 
     ' Fills the editor's boxes as a user would.

@@ -11,18 +11,8 @@ Module Viewer
         Dim FileName As String
         Dim FileText As String
 
-        ' The report path reaches us unquoted, so Mono splits it at the spaces and drops its
-        ' backslash (the separator before the report name): join the pieces and, if no file has
-        ' that name, find the folder the name was glued to.
         FileName = String.Join(" ", args).Replace("\", "/")
-        If Not File.Exists(FileName) Then
-            For i As Integer = FileName.Length - 1 To 1 Step -1
-                If FileName(i - 1) <> "/" AndAlso Directory.Exists(FileName.Substring(0, i)) AndAlso File.Exists(FileName.Substring(0, i) & "/" & FileName.Substring(i)) Then
-                    FileName = FileName.Substring(0, i) & "/" & FileName.Substring(i)
-                    Exit For
-                End If
-            Next i
-        End If
+        If Not File.Exists(FileName) Then FileName = FindFile(FileName)
 
         If Not File.Exists(FileName) Then
             FileText = "File not found."
@@ -57,5 +47,26 @@ Module Viewer
         AddHandler frm.Shown, Sub() txt.Select(0, 0)
         Application.Run(frm)
     End Sub
+
+    ''' <summary>
+    ''' The report path is handed over unquoted, and Mono splits it at the spaces and drops its
+    ''' backslashes and quote marks (the one before the report name, and the feet-inch marks in
+    ''' it). This finds the file in the longest leading folder whose name, read without those
+    ''' marks, matches the rest.
+    ''' </summary>
+    Private Function FindFile(ByVal Given As String) As String
+        For i As Integer = Given.Length - 1 To 1 Step -1
+            If Directory.Exists(Given.Substring(0, i)) Then
+                For Each f As String In Directory.GetFiles(Given.Substring(0, i))
+                    If Plain(Path.GetFileName(f)) = Plain(Given.Substring(i).TrimStart("/"c)) Then Return f
+                Next f
+            End If
+        Next i
+        Return Given
+    End Function
+
+    Private Function Plain(ByVal s As String) As String
+        Return Text.RegularExpressions.Regex.Replace(Text.RegularExpressions.Regex.Replace(s, "['""\\]", ""), "\s+", " ")
+    End Function
 
 End Module
