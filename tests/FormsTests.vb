@@ -99,7 +99,7 @@ Public Class FormsTests
         Assert.Equal({"a", "B"}, From v As cls_Vehicle In Vehicles Select v.strVehicleName)
     End Sub
 
-    <Fact(Skip:="needs Loads")>
+    <Fact>
     Public Sub RatingResultsRunButtonFillsSummaryForOneCell()
         Dim Main = IxtaVan.My.MyProject.Forms.frm_01_MainAppForm
         Dim Results = IxtaVan.My.MyProject.Forms.frm_22_RatingResults
