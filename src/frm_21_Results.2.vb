@@ -43,6 +43,14 @@ Handles btn_AutoDesign.Click
         Me.gbox_Results.Text = "Summary of Noncompliant Elements"
         ' Autodesign
         frm_01_MainAppForm.AutoDesign()
+        ' Under Mono a grid keeps a pending new row across its table's Clear and then misses the
+        ' rows added after it: drop that row and bind the grid again.
+        For Each dgv As DataGridView In {dgv_SingleReinfData, dgv_TwinReinfData, dgv_TripleReinfData}
+            Dim bs As BindingSource = dgv.DataSource
+            bs.CancelEdit()
+            dgv.DataSource = Nothing
+            dgv.DataSource = bs
+        Next
     End Sub
     Private Sub btn_LongAutoReport_Click _
     (sender As Object,

@@ -99,10 +99,11 @@ Public Class FormsTests
         Assert.Equal({"a", "B"}, From v As cls_Vehicle In Vehicles Select v.strVehicleName)
     End Sub
 
-    <Fact>
-    Public Sub RatingResultsRunButtonFillsSummaryForOneCell()
+    ''' <summary>
+    ''' Shows the main window's default instance without its start-up message boxes.
+    ''' </summary>
+    Friend Shared Function ShowMainWindow() As frm_01_MainAppForm
         Dim Main = IxtaVan.My.MyProject.Forms.frm_01_MainAppForm
-        Dim Results = IxtaVan.My.MyProject.Forms.frm_22_RatingResults
         ' The main window's Load warns in a message box about a missing report folder; point the
         ' stored folder at an existing one for the test, then put the stored value back.
         Dim ReportPath = GetSetting("CulvertCalc", "ProgPreferences", "ReportPath", "")
@@ -114,6 +115,13 @@ Public Class FormsTests
         Finally
             SaveSetting("CulvertCalc", "ProgPreferences", "ReportPath", ReportPath)
         End Try
+        Return Main
+    End Function
+
+    <Fact>
+    Public Sub RatingResultsRunButtonFillsSummaryForOneCell()
+        Dim Main = ShowMainWindow()
+        Dim Results = IxtaVan.My.MyProject.Forms.frm_22_RatingResults
         Main.TheCulvert.CulvertOptions.bIsProgramInDesignMode = False
         Main.TheCulvert.Geometry.iNoOfCells = 1
         Results.MdiParent = Main

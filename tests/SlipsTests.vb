@@ -1,10 +1,8 @@
-Imports System.Reflection
-
 Public Class MainFormSlipsTests
     ' Exit with no child window open: the closing handler must not throw, and the preferences
     ' must be saved under the name the program reads them back with.
     Private Shared Sub CloseMainForm(ByVal f As frm_01_MainAppForm)
-        GetType(frm_01_MainAppForm).GetMethod("frm_01_MainAppForm_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance) _
+        GetType(frm_01_MainAppForm).GetMethod("frm_01_MainAppForm_FormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .Invoke(f, {f, New FormClosingEventArgs(CloseReason.UserClosing, False)})
     End Sub
 
