@@ -41,11 +41,16 @@ Handles btn_AutoDesign.Click
         frm_01_MainAppForm.TheCulvert.CulvertOptions.bIsProgramInDesignMode = True
         ' User message
         Me.gbox_Results.Text = "Summary of Noncompliant Elements"
+        ' Under Mono a bound grid whose current cell is on its new row fails when rows reach its
+        ' table, and misses the rows added after the table is cleared: the current cells are
+        ' cleared before the run and the grids bound again after it.
+        Dim Grids() As DataGridView = {dgv_SingleReinfData, dgv_TwinReinfData, dgv_TripleReinfData}
+        For Each dgv As DataGridView In Grids
+            dgv.CurrentCell = Nothing
+        Next
         ' Autodesign
         frm_01_MainAppForm.AutoDesign()
-        ' Under Mono a grid keeps a pending new row across its table's Clear and then misses the
-        ' rows added after it: drop that row and bind the grid again.
-        For Each dgv As DataGridView In {dgv_SingleReinfData, dgv_TwinReinfData, dgv_TripleReinfData}
+        For Each dgv As DataGridView In Grids
             Dim bs As BindingSource = dgv.DataSource
             bs.CancelEdit()
             dgv.DataSource = Nothing
