@@ -122,8 +122,7 @@ Public Class FormsTests
     Public Sub RatingResultsRunButtonFillsSummaryForOneCell()
         Dim Main = ShowMainWindow()
         Dim Results = IxtaVan.My.MyProject.Forms.frm_22_RatingResults
-        Main.TheCulvert.CulvertOptions.bIsProgramInDesignMode = False
-        Main.TheCulvert.Geometry.iNoOfCells = 1
+        ProgRoutineTests.NewProject(1).CulvertOptions.bIsProgramInDesignMode = False
         Results.MdiParent = Main
         Results.Show()
         Results.Activate()
