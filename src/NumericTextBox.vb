@@ -69,6 +69,9 @@ Public Class NumericTextBox
 
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
         MyBase.OnValidating(e)
+        ' Mono's Form.Close validates every box of the form, hidden ones too; Windows checks none
+        ' of those, so a hidden box is left alone.
+        If Not Visible Then Exit Sub
         If IsNumeric(Text) Then
             e.Cancel = False
         Else
@@ -78,6 +81,12 @@ Public Class NumericTextBox
 
         ValidateData()
 
+    End Sub
+
+    Protected Overrides Sub OnLostFocus(ByVal e As System.EventArgs)
+        ' The forms' LostFocus handlers write Text to the model. Under Mono focus leaves the box
+        ' while ValidateData's message is shown, so a non-numeric text is left to that message.
+        If IsNumeric(Text) Then MyBase.OnLostFocus(e)
     End Sub
 
     Private Sub ValidateData()

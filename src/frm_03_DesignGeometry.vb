@@ -656,7 +656,7 @@ Public Class frm_03_DesignGeometry
 
         If chk_bIsExtWallThickSameAsIntWall.Checked = True Then
             ntxt_IntWallThick.Text = ntxt_ExtWallThick.Text
-            frm_01_MainAppForm.TheCulvert.Geometry.dblMinIntWallThick = ntxt_IntWallThick.Text
+            frm_01_MainAppForm.TheCulvert.Geometry.dblMinIntWallThick = Val(ntxt_IntWallThick.Text)
         End If
 
     End Sub

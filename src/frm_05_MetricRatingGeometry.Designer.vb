@@ -147,7 +147,7 @@ Partial Class frm_05_MetricRatingGeometry
         Me.ntxt_TroughTaperLength.CheckRange = True
         Me.ntxt_TroughTaperLength.DataErrExists = False
         Me.ntxt_TroughTaperLength.Location = New System.Drawing.Point(170, 280)
-        Me.ntxt_TroughTaperLength.MaxValue = 150!
+        Me.ntxt_TroughTaperLength.MaxValue = 203.2!
         Me.ntxt_TroughTaperLength.MinValue = 0!
         Me.ntxt_TroughTaperLength.Name = "ntxt_TroughTaperLength"
         Me.ntxt_TroughTaperLength.OriginalBackColor = System.Drawing.Color.Empty
@@ -155,7 +155,7 @@ Partial Class frm_05_MetricRatingGeometry
         Me.ntxt_TroughTaperLength.TabIndex = 10
         Me.ntxt_TroughTaperLength.Text = "150"
         Me.ntxt_TroughTaperLength.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ToolTip.SetToolTip(Me.ntxt_TroughTaperLength, "Width of Tapered Portion of Frost Trough (mm)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "0 (Min.) / 150 (Max.)")
+        Me.ToolTip.SetToolTip(Me.ntxt_TroughTaperLength, "Width of Tapered Portion of Frost Trough (mm)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "0 (Min.) / 203.2 (Max.)")
         Me.ntxt_TroughTaperLength.VarName = "Frost Trough - Width of Tapered"
         '
         'ntxt_ExtWallThick
@@ -199,7 +199,7 @@ Partial Class frm_05_MetricRatingGeometry
         Me.ntxt_TroughLength.CheckRange = True
         Me.ntxt_TroughLength.DataErrExists = False
         Me.ntxt_TroughLength.Location = New System.Drawing.Point(143, 245)
-        Me.ntxt_TroughLength.MaxValue = 150!
+        Me.ntxt_TroughLength.MaxValue = 152.4!
         Me.ntxt_TroughLength.MinValue = 0!
         Me.ntxt_TroughLength.Name = "ntxt_TroughLength"
         Me.ntxt_TroughLength.OriginalBackColor = System.Drawing.Color.Empty
@@ -207,7 +207,7 @@ Partial Class frm_05_MetricRatingGeometry
         Me.ntxt_TroughLength.TabIndex = 9
         Me.ntxt_TroughLength.Text = "100"
         Me.ntxt_TroughLength.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ToolTip.SetToolTip(Me.ntxt_TroughLength, "Width Of Constant Depth Portion of Frost Trough (mm)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "0 (Min.) / 150 (Max.)")
+        Me.ToolTip.SetToolTip(Me.ntxt_TroughLength, "Width Of Constant Depth Portion of Frost Trough (mm)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "0 (Min.) / 152.4 (Max.)")
         Me.ntxt_TroughLength.VarName = "Frost Trough - Width Of Constant Depth Width"
         '
         'ntxt_Haunch

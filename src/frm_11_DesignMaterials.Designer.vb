@@ -144,7 +144,7 @@ Partial Class frm_11_DesignMaterials
         Me.ntxt_MaxAggSize.Text = "3.5"
         Me.ntxt_MaxAggSize.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ToolTip1.SetToolTip(Me.ntxt_MaxAggSize, "0.25 (Min.) / 2.0 (Max.)")
-        Me.ntxt_MaxAggSize.VarName = "Concrete Compressive Strength"
+        Me.ntxt_MaxAggSize.VarName = "Max. Aggregate Size"
         '
         'Label5
         '

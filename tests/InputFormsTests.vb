@@ -1,0 +1,66 @@
+Public Class InputFormsTests
+    ' The main window as the program shows it, with a fresh one-cell project and no child window.
+    Private Shared Function StartProject() As frm_01_MainAppForm
+        Dim Main = FormsTests.ShowMainWindow()
+        Main.CloseAllToolStripMenuItem1.PerformClick()
+        ProgRoutineTests.NewProject(1)
+        Return Main
+    End Function
+
+    ' Back to design mode with no child window, as the other tests expect.
+    Private Shared Sub EndProject(ByVal Main As frm_01_MainAppForm)
+        Main.DesignToolStripMenuItem.PerformClick()
+        Main.CloseAllToolStripMenuItem1.PerformClick()
+        Main.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub EmptiedBoxShowsItsMessageAndLeavesTheModel()
+        Using Answers As New MessageAnswerer
+            Dim Main = StartProject()
+            Dim g = IxtaVan.My.MyProject.Forms.frm_03_DesignGeometry
+            Main.CulvertGeometryToolStripMenuItem1.PerformClick()
+            Main.TheCulvert.Geometry.dblCellSpanIO = 7
+            g.ntxt_ClearSpan.Focus()
+            g.ntxt_ClearSpan.Text = ""
+            g.ntxt_ClearHeight.Focus()
+            Assert.Equal({"Value for Clear Span is not a numeric value.  Please re-enter a numeric value."}, Answers.Texts)
+            Assert.Equal(7.0, Main.TheCulvert.Geometry.dblCellSpanIO)
+            g.ntxt_ClearSpan.Focus()
+            g.ntxt_ClearSpan.Text = "12"
+            g.ntxt_ClearHeight.Focus()
+            Assert.Equal(12.0, Main.TheCulvert.Geometry.dblCellSpanIO)
+            ' An emptied exterior wall box mirrored into the interior one.
+            g.chk_UseDefaultWallThickness.Checked = False
+            g.ntxt_ExtWallThick.Text = ""
+            g.ntxt_ExtWallThick.Text = "9"
+            EndProject(Main)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReinforcingWindowWithHiddenBoxesGivesWayToTheMetricOne()
+        Using Answers As New MessageAnswerer
+            Dim Main = StartProject()
+            Main.EnglishUnitsToolStripMenuItem.PerformClick()
+            Main.ReinforcingToolStripMenuItem.PerformClick()
+            Main.MetricUnitsToolStripMenuItem.PerformClick()
+            Assert.Empty(From t In Answers.Texts Where t.Contains("numeric"))
+            Assert.Equal({"frm_20_MetricRatingReinfInput"}, From f As Form In Main.MdiChildren Select f.Name)
+            EndProject(Main)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MetricGeometryAcceptsTheDefaultCulvert()
+        Using Answers As New MessageAnswerer
+            Dim Main = StartProject()
+            Main.MetricUnitsToolStripMenuItem.PerformClick()
+            Main.CulvertGeometryToolStripMenuItem1.PerformClick()
+            Main.DesignToolStripMenuItem.PerformClick()
+            Assert.Empty(From t In Answers.Texts Where t.Contains("value"))
+            Assert.Equal({"frm_03_DesignGeometry"}, From f As Form In Main.MdiChildren Select f.Name)
+            EndProject(Main)
+        End Using
+    End Sub
+End Class
