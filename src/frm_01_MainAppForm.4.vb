@@ -251,20 +251,39 @@ Partial Public Class frm_01_MainAppForm
 
                 Dim ControlOnForm As TextBox = ActiveMDI.ActiveControl
 
-                ' The clipboard is emptied first so stale formats from earlier copies do not
-                ' linger beside the new text.
-                Clipboard.Clear()
-                Clipboard.SetText(ControlOnForm.SelectedText)
+                CopyToClipboard(ControlOnForm)
                 ' Only the selected text is removed. For grids nothing is removed, so Cut acts as
                 ' Copy there.
                 ControlOnForm.SelectedText = ""
 
             Case "DataGridView"
-                Dim ControlOnForm As DataGridView = ActiveMDI.ActiveControl
-
-                Clipboard.Clear()
-                Clipboard.SetDataObject(ControlOnForm.GetClipboardContent)
+                CopyToClipboard(ActiveMDI.ActiveControl)
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' Puts the selected text of a text box, or the text of a grid's selected cells in its visible
+    ''' columns (tab-separated, a line a row, as Windows' GetClipboardContent gives it; Mono's also
+    ''' holds the hidden columns), on the clipboard. The clipboard is emptied first so stale
+    ''' formats from earlier copies do not linger beside the new text. An empty selection copies
+    ''' nothing.
+    ''' </summary>
+    Private Sub CopyToClipboard(ByVal ThatControl As Control)
+        Dim Text As String
+        If TypeOf ThatControl Is DataGridView Then
+            Text = String.Join(vbCrLf, From Row As DataGridViewRow In CType(ThatControl, DataGridView).Rows
+                                       Let Cells = (From Cell As DataGridViewCell In Row.Cells
+                                                    Where (Row.Selected Or Cell.Selected) And Cell.OwningColumn.Visible
+                                                    Order By Cell.OwningColumn.DisplayIndex
+                                                    Select CStr(Cell.FormattedValue)).ToArray()
+                                       Where Cells.Length > 0
+                                       Select String.Join(vbTab, Cells))
+        Else
+            Text = CType(ThatControl, TextBox).SelectedText
+        End If
+        If Text = "" Then Exit Sub
+        Clipboard.Clear()
+        Clipboard.SetText(Text)
     End Sub
 
     Private Sub CopyToolStripMenuItem1_Click_1(sender As System.Object, e As System.EventArgs) Handles CopyToolStripMenuItem1.Click, CopyToolStripButton.Click
@@ -274,18 +293,9 @@ Partial Public Class frm_01_MainAppForm
         Dim ActiveControl As String = ActiveMDI.ActiveControl.GetType.Name
 
         Select Case ActiveControl
-            Case "TextBox", "DataGridViewTextBoxEditingControl", "NumericTextBox"
+            Case "TextBox", "DataGridViewTextBoxEditingControl", "NumericTextBox", "DataGridView"
 
-                Dim ControlOnForm As TextBox = ActiveMDI.ActiveControl
-
-                Clipboard.Clear()
-                Clipboard.SetText(ControlOnForm.SelectedText)
-
-            Case "DataGridView"
-                Dim ControlOnForm As DataGridView = ActiveMDI.ActiveControl
-
-                Clipboard.Clear()
-                Clipboard.SetDataObject(ControlOnForm.GetClipboardContent)
+                CopyToClipboard(ActiveMDI.ActiveControl)
         End Select
 
     End Sub
@@ -355,9 +365,11 @@ Partial Public Class frm_01_MainAppForm
         ' RowIndex stays -1 when there is no current row, so the first line goes into a newly
         ' added row.
         If DGV.CurrentRow Is Nothing = False Then RowIndex = DGV.CurrentRow.Index
+        ' Under Mono the new row is only selected, never made current (frm_21_Results' MouseDown).
+        If DGV.AllowUserToAddRows AndAlso DGV.Rows(DGV.NewRowIndex).Selected Then RowIndex = DGV.NewRowIndex
         ' A fully selected row is pasted from the first column. Otherwise pasting starts at the
         ' current cell's column.
-        If DGV.CurrentRow.Selected = True Then
+        If DGV.Rows(RowIndex).Selected = True Then
             ColumnIndex = 0
         Else
             ColumnIndex = DGV.CurrentCell.ColumnIndex
@@ -369,6 +381,9 @@ Partial Public Class frm_01_MainAppForm
 
         ' Empty entries are removed, so blank lines and a trailing line break add no rows.
         Dim LinesArray() As String = ClipboardText.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        ' Mono's grid adds rows of its own when rows reach its list while it has a new row, as the
+        ' auto design's grids do, so it has none while the lines are pasted.
+        DGV.AllowUserToAddRows = False
 
         For Each Line As String In LinesArray
 
@@ -377,9 +392,9 @@ Partial Public Class frm_01_MainAppForm
             Dim DRV As DataRowView
             Dim RowArray() As String = Line.Split(vbTab)
 
-            ' Only rows before the last grid row are overwritten. A line that would land on or
-            ' past the last row appends a new row instead.
-            If RowIndex >= 0 AndAlso RowIndex < DGV.Rows.Count - 1 Then
+            ' Only the existing rows are overwritten (the grid has no new row here). A line that
+            ' would land past them appends a new row instead.
+            If RowIndex >= 0 AndAlso RowIndex < DGV.Rows.Count Then
                 DRV = CType(DGV.Rows(RowIndex).DataBoundItem, DataRowView)
                 ' Once a row has been appended, Rows.Count grows while RowIndex stays put, so this
                 ' test could pass again. This flag keeps every later line appending instead of
@@ -428,11 +443,16 @@ Partial Public Class frm_01_MainAppForm
 
             Next
 
-            ' Each row is committed before the next line is processed.
+            ' Each row is committed before the next line is processed. Mono's AddNew leaves the
+            ' position where it was, so the row is made the current item first.
+            DGV_bs.Position = DGV_bs.IndexOf(DRV)
             DGV_bs.EndEdit()
             DGV.Update()
 
         Next
+        DGV.AllowUserToAddRows = True
+        ' Mono's grid may still show an added row twice until its rows are built again.
+        DGV_bs.ResetBindings(False)
 
     End Sub
 

@@ -41,22 +41,44 @@ Handles btn_AutoDesign.Click
         frm_01_MainAppForm.TheCulvert.CulvertOptions.bIsProgramInDesignMode = True
         ' User message
         Me.gbox_Results.Text = "Summary of Noncompliant Elements"
-        ' Under Mono a bound grid whose current cell is on its new row fails when rows reach its
-        ' table, and misses the rows added after the table is cleared: the current cells are
-        ' cleared before the run and the grids bound again after it.
+        ' Under Mono a bound grid with its new row fails when rows reach its table, or loses or
+        ' hides some of them: the grids have no new row during the run.
         Dim Grids() As DataGridView = {dgv_SingleReinfData, dgv_TwinReinfData, dgv_TripleReinfData}
         For Each dgv As DataGridView In Grids
-            dgv.CurrentCell = Nothing
+            dgv.AllowUserToAddRows = False
         Next
         ' Autodesign
         frm_01_MainAppForm.AutoDesign()
         For Each dgv As DataGridView In Grids
+            dgv.AllowUserToAddRows = True
             Dim bs As BindingSource = dgv.DataSource
-            bs.CancelEdit()
             dgv.DataSource = Nothing
             dgv.DataSource = bs
         Next
     End Sub
+
+    ''' <summary>
+    ''' Under Mono a click on a row header selects the row without making it current, and a bound
+    ''' grid whose new row is made current adds empty rows to its table: a header click makes its
+    ''' row current, as on Windows, and under Mono a click on the new row only selects it, so that
+    ''' a paste on it adds one row. The paste, the checks and the reports work on the current row.
+    ''' </summary>
+    Private Sub ReinfData_MouseDown(sender As Object, e As MouseEventArgs) Handles dgv_SingleReinfData.MouseDown, dgv_TwinReinfData.MouseDown, dgv_TripleReinfData.MouseDown
+        Dim dgv As DataGridView = sender
+        Dim Hit As DataGridView.HitTestInfo = dgv.HitTest(e.X, e.Y)
+        If Hit.RowIndex >= 0 AndAlso dgv.Rows(Hit.RowIndex).IsNewRow AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            ' The click then lands on no row; the new row comes back, selected alone, after it.
+            dgv.AllowUserToAddRows = False
+            dgv.BeginInvoke(Sub()
+                                dgv.AllowUserToAddRows = True
+                                dgv.ClearSelection()
+                                dgv.Rows(dgv.NewRowIndex).Selected = True
+                            End Sub)
+        ElseIf Hit.Type = DataGridViewHitTestType.RowHeader Then
+            dgv.CurrentCell = dgv.Rows(Hit.RowIndex).Cells((From c As DataGridViewColumn In dgv.Columns Where c.Visible Order By c.DisplayIndex).First().Index)
+        End If
+    End Sub
+
     Private Sub btn_LongAutoReport_Click _
     (sender As Object,
     e As System.EventArgs) Handles btn_LongAutoReport.Click

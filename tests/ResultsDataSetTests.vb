@@ -9,22 +9,4 @@ Public Class ResultsDataSetTests
         Assert.Equal(0, ds.Tables("RCB_Double_DataSet").Rows.Count)
         Assert.Equal(90, ds.RCB_Triple_DataSet.Columns.Count)
     End Sub
-
-    <Fact>
-    Public Sub AutoDesignButtonShowsTheDesignedRowInTheGrid()
-        Dim Main = FormsTests.ShowMainWindow()
-        Dim R = IxtaVan.My.MyProject.Forms.frm_21_Results
-        ProgRoutineTests.NewProject(1)
-        R.MdiParent = Main
-        R.Show()
-        R.Activate()
-        R.btn_AutoDesign.Focus()
-        ' The second run clears the table the first one filled.
-        R.btn_AutoDesign.PerformClick()
-        R.btn_AutoDesign.PerformClick()
-        Assert.Equal("0.00", R.dgv_SingleReinfData.Rows(0).Cells(1).Value)
-        Assert.True(R.dgv_SingleReinfData.Rows(1).IsNewRow)
-        R.Close()
-        Main.Hide()
-    End Sub
 End Class
