@@ -42,7 +42,8 @@ Handles btn_AutoDesign.Click
         ' User message
         Me.gbox_Results.Text = "Summary of Noncompliant Elements"
         ' Under Mono a bound grid with its new row fails when rows reach its table, or loses or
-        ' hides some of them: the grids have no new row during the run.
+        ' hides some of them: the grids have no new row during the run, and are bound again after
+        ' it, which makes their first row current as on Windows.
         Dim Grids() As DataGridView = {dgv_SingleReinfData, dgv_TwinReinfData, dgv_TripleReinfData}
         For Each dgv As DataGridView In Grids
             dgv.AllowUserToAddRows = False
