@@ -105,10 +105,12 @@ End Class
 
 Public Class ProgRoutineSlipsTests
     ' The echo prints the soil-structure factor the analysis computes, so the analysis must run
-    ' first: with no load object yet, an echo written before the analysis throws.
+    ' first: with no load object yet, an echo written before the analysis throws. The echo lists
+    ' the main window's vehicles, so the project is the main window's, as the program runs it.
     <Fact>
     Public Sub DesignCheckRunsTheAnalysisBeforeTheInputEcho()
-        Dim c As New Classes With {.MembLoadsEV = Nothing}
+        Dim c = ProgRoutineTests.NewProject(1)
+        c.MembLoadsEV = Nothing
         Dim ex = Record.Exception(Sub() Call New ProgRoutine().RunDesignCheck(c))
         Assert.False(TypeOf ex Is NullReferenceException, ex?.ToString())
     End Sub
