@@ -58,6 +58,8 @@ Partial Public Class frm_01_MainAppForm
         frm_21_Results.ResultsGridViewDataSets.Tables("RCB_Double_DataSet").Clear()
         frm_21_Results.ResultsGridViewDataSets.Tables("RCB_Triple_DataSet").Clear()
 
+        ' As in OpenFile, the box that holds the cursor gives it up before the project is replaced.
+        Controls.OfType(Of MdiClient)().First().Focus()
         TheCulvert = New Classes
         AppInfo = New cls_ApplicationInformation
         AppInfo.LastDirectoryForFileAccess = My.Computer.FileSystem.SpecialDirectories.MyDocuments
@@ -138,6 +140,10 @@ Partial Public Class frm_01_MainAppForm
     ''' belong to the previous inputs.
     ''' </summary>
     Private Sub OpenFile(ByVal File_Name As String)
+        ' The box that holds the cursor gives it up to the window's background before the read.
+        ' Otherwise it loses the cursor when LoadDataIntoOpenForms closes its window for the
+        ' file's mode, and its handler writes the previous project's text into the file just read.
+        Controls.OfType(Of MdiClient)().First().Focus()
         ' The vehicle list is cleared before reading so entries from the previous project do not
         ' remain.
         TheCulvert.VehicleList.Clear()

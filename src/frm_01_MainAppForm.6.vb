@@ -328,6 +328,9 @@ Partial Public Class frm_01_MainAppForm
             'Close Menu
             DesignToolStripMenuItem.Checked = True
             RatingToolStripMenuItem.Checked = False
+            ' Design mode uses neither unit choice, so both unit items are cleared.
+            EnglishUnitsToolStripMenuItem.Checked = False
+            MetricUnitsToolStripMenuItem.Checked = False
 
         Else
             stat_Mode.Text = "Rating"
@@ -342,8 +345,6 @@ Partial Public Class frm_01_MainAppForm
             DesignToolStripMenuItem.Checked = False
             RatingToolStripMenuItem.Checked = True
 
-            ' Unit menu checks are updated only in rating mode. In design mode they keep whatever
-            ' state they last had.
             If TheCulvert.CulvertOptions.bIsInputInEnglishUnits = True Then
                 EnglishUnitsToolStripMenuItem.Checked = True
                 MetricUnitsToolStripMenuItem.Checked = False

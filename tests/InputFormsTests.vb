@@ -63,4 +63,42 @@ Public Class InputFormsTests
             EndProject(Main)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RecentFileOpenedFromAMetricBoxKeepsItsOwnValuesAndMode()
+        Using Answers As New MessageAnswerer
+            Dim Main = StartProject()
+            Dim Design = IO.Path.GetTempFileName(), Metric = IO.Path.GetTempFileName()
+            Main.TheCulvert.Geometry.dblFillDepthIO = 12
+            Main.AppInfo.ProjectFile = Design
+            Main.SaveToolStripMenuItem1.PerformClick()
+            Main.NewProjectToolStripMenuItem1.PerformClick()
+            Main.MetricUnitsToolStripMenuItem.PerformClick()
+            Main.FillPropertiesToolStripMenuItem1.PerformClick()
+            ' The metric project is saved with the cursor left in its Fill Height box.
+            Dim m = IxtaVan.My.MyProject.Forms.frm_08_MetricRatingFillProperties
+            m.ntxt_FillDepth.Focus()
+            m.ntxt_FillDepth.Text = "4877"
+            Main.AppInfo.ProjectFile = Metric
+            Main.SaveToolStripMenuItem1.PerformClick()
+            Assert.True(m.ntxt_FillDepth.Focused)
+
+            Dim Recent = From i As ToolStripItem In Main.FileToolStripMenuItem1.DropDownItems Where Design.Equals(i.Tag)
+            Recent.First().PerformClick()
+            Application.DoEvents()
+            Assert.Equal(12.0, Main.TheCulvert.Geometry.dblFillDepthIO)
+            Assert.Equal("12", IxtaVan.My.MyProject.Forms.frm_06_DesignFillProperties.ntxt_FillDepth.Text)
+            Assert.False(Main.MetricUnitsToolStripMenuItem.Checked)
+            Main.MetricUnitsToolStripMenuItem.PerformClick()
+            Assert.Equal({"frm_08_MetricRatingFillProperties"}, From f As Form In Main.MdiChildren Select f.Name)
+            ' A new project from that box, saved, starts with no fill either.
+            m.ntxt_FillDepth.Focus()
+            m.ntxt_FillDepth.Text = "4877"
+            Main.SaveToolStripMenuItem1.PerformClick()
+            Main.NewProjectToolStripMenuItem1.PerformClick()
+            Assert.Equal(0.0, Main.TheCulvert.Geometry.dblFillDepthIO)
+            IO.File.Delete(Design) : IO.File.Delete(Metric)
+            EndProject(Main)
+        End Using
+    End Sub
 End Class
