@@ -80,6 +80,24 @@ Handles btn_AutoDesign.Click
         End If
     End Sub
 
+    ''' <summary>
+    ''' Under Mono, Enter or Down on a grid's last row would make its new row current, which adds
+    ''' empty rows to the table as a click on it would (ReinfData_MouseDown). There the keys end
+    ''' the edit and select the new row alone, as that click does; the edited row stays current.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        For Each dgv As DataGridView In {dgv_SingleReinfData, dgv_TwinReinfData, dgv_TripleReinfData}
+            If (keyData = Keys.Enter Or keyData = Keys.Down) AndAlso dgv.ContainsFocus AndAlso dgv.AllowUserToAddRows AndAlso
+                dgv.CurrentCell IsNot Nothing AndAlso dgv.CurrentCell.RowIndex = dgv.NewRowIndex - 1 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+                dgv.EndEdit()
+                dgv.ClearSelection()
+                dgv.Rows(dgv.NewRowIndex).Selected = True
+                Return True
+            End If
+        Next
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub btn_LongAutoReport_Click _
     (sender As Object,
     e As System.EventArgs) Handles btn_LongAutoReport.Click

@@ -77,4 +77,27 @@ Public Class ResultsGridTests
         R.dgv_SingleReinfData.CancelEdit()
         R.Close()
     End Sub
+
+    <Fact>
+    Public Sub EnterOnTheLastRowAddsNoRowAndTheRowIsChecked()
+        Dim R = ShowResults()
+        Dim g = R.dgv_SingleReinfData
+        g.Focus()
+        g.CurrentCell = g.Rows(1).Cells(4)
+        g.BeginEdit(True)
+        R.ActiveControl.Text = "7"
+        ' Enter as the keyboard gives it to the cell's editing box.
+        Dim Enter = Message.Create(R.ActiveControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+        R.ActiveControl.PreProcessMessage(Enter)
+        Application.DoEvents()
+        Assert.Equal({"2.00", "10.00"}, Fills(R))
+        Assert.Equal(2, R.ResultsGridViewDataSets.RCB_Single_DataSet.Rows.Count)
+        R.btn_DesignCheck.PerformClick()
+        Assert.Equal(7.0, CDbl(R.ResultsGridViewDataSets.RCB_Single_DataSet.Rows(1)("A")))
+        ' The thinner slab of the edited row fails its check.
+        Assert.Contains("Insufficient moment capacity", R.txt_Results.Text)
+        R.btn_AutoDesign.PerformClick()
+        Assert.Equal({"2.00", "10.00"}, Fills(R))
+        R.Close()
+    End Sub
 End Class
