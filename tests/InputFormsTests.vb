@@ -69,6 +69,8 @@ Public Class InputFormsTests
         Using Answers As New MessageAnswerer
             Dim Main = StartProject()
             Dim Design = IO.Path.GetTempFileName(), Metric = IO.Path.GetTempFileName()
+            ' The user's recent files, put back at the end.
+            Dim RecentFiles = (From i In Enumerable.Range(1, 10) Select GetSetting("CulvertCalc", "MRU", "File" & i, "")).ToArray()
             Main.TheCulvert.Geometry.dblFillDepthIO = 12
             Main.AppInfo.ProjectFile = Design
             Main.SaveToolStripMenuItem1.PerformClick()
@@ -98,6 +100,9 @@ Public Class InputFormsTests
             Main.NewProjectToolStripMenuItem1.PerformClick()
             Assert.Equal(0.0, Main.TheCulvert.Geometry.dblFillDepthIO)
             IO.File.Delete(Design) : IO.File.Delete(Metric)
+            For i = 1 To 10
+                SaveSetting("CulvertCalc", "MRU", "File" & i, RecentFiles(i - 1))
+            Next
             EndProject(Main)
         End Using
     End Sub
