@@ -66,15 +66,15 @@ Partial Module ConcreteDesign
                                                               MySectionForces.dblSecForcesStr1a(iMembNumber, Math.Ceiling(dblSection * 10), 1, 1))))
 
             ' For the capacity check below, take As 1.0 and yield 60, so capacity is 60. Axial 18
-            ' with dv 10 and phiTens 0.9 gives 2. Moment 90 with phiComp 0.9 gives 50. Shear 7.5
+            ' with phiComp 0.9 gives 10. Moment 378 with dv 10 and phiTens 0.9 gives 42. Shear 7.5
             ' with phiShear 0.75 gives 10. Demand is 62, which exceeds 60, so the position steps
-            ' again. The moment keeps its sign here, unlike shear and axial.
+            ' again. The moment keeps its sign here and the check uses its magnitude.
             dblMoment = MyStdFun.Interpolate(dblSection * 10, Math.Floor(dblSection * 10), Math.Ceiling(dblSection * 10), _
                                              MySectionForces.dblSecForcesStr1a(iMembNumber, Math.Floor(dblSection * 10), 0, 1), _
                                              MySectionForces.dblSecForcesStr1a(iMembNumber, Math.Ceiling(dblSection * 10), 0, 1))
 
             'Check if available capacity is less than demand
-            If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblAxDL) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * dblMoment / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
+            If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblMoment) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * Math.Abs(dblAxDL) / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
 
                 'Increment or decrement start location by .025 (if moving towards the corner, decrement, if moving 
                 'away from the corner, increment)
@@ -105,7 +105,7 @@ Partial Module ConcreteDesign
                                              MySectionForces.dblSecForcesStr1b(iMembNumber, Math.Ceiling(dblSection * 10), 0, 1))
 
             'Check if available capacity is less than demand
-            If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblAxDL) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * dblMoment / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
+            If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblMoment) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * Math.Abs(dblAxDL) / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
 
                 'Increment or decrement start location by .025 (if moving towards the corner, decrement, if moving 
                 'away from the corner, increment)
@@ -135,7 +135,7 @@ Partial Module ConcreteDesign
                                              MySectionForces.dblSecForcesStr1c(iMembNumber, Math.Ceiling(dblSection * 10), 0, 1))
 
             'Check if available capacity is less than demand
-            If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblAxDL) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * dblMoment / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
+            If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblMoment) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * Math.Abs(dblAxDL) / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
 
                 'Increment or decrement start location by .025 (if moving towards the corner, decrement, if moving 
                 'away from the corner, increment)
@@ -167,7 +167,7 @@ Partial Module ConcreteDesign
                                                  MySectionForces.dblSecForcesStr2a(iMembNumber, Math.Ceiling(dblSection * 10), 0, 1))
 
                 'Check if available capacity is less than demand
-                If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblAxDL) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * dblMoment / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
+                If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblMoment) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * Math.Abs(dblAxDL) / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
 
                     'Increment or decrement start location by .025 (if moving towards the corner, decrement, if moving 
                     'away from the corner, increment)
@@ -195,7 +195,7 @@ Partial Module ConcreteDesign
                                                  MySectionForces.dblSecForcesStr2b(iMembNumber, Math.Ceiling(dblSection * 10), 0, 1))
 
                 'Check if available capacity is less than demand
-                If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblAxDL) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * dblMoment / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
+                If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblMoment) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * Math.Abs(dblAxDL) / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
 
                     'Increment or decrement start location by .025 (if moving towards the corner, decrement, if moving 
                     'away from the corner, increment)
@@ -223,7 +223,7 @@ Partial Module ConcreteDesign
                                                  MySectionForces.dblSecForcesStr2c(iMembNumber, Math.Ceiling(dblSection * 10), 0, 1))
 
                 'Check if available capacity is less than demand
-                If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblAxDL) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * dblMoment / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
+                If dblAsProv * MyMaterials.dblReinfYieldStr < (Math.Abs(dblMoment) / (dbl_dv * MyResistFactors.dblPhiTens) + 0.5 * Math.Abs(dblAxDL) / MyResistFactors.dblPhiComp + dblShear / MyResistFactors.dblPhiShear) Then
 
                     'Increment or decrement start location by .025 (if moving towards the corner, decrement, if moving 
                     'away from the corner, increment)
