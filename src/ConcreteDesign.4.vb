@@ -137,8 +137,8 @@ Partial Module ConcreteDesign
         dblIntWallHeight = dblFloorThick - dblMudMatThick
         ' dblSectionRatio is 0.6 + 0.03 * thickness, never below 1.0, and it stays at 1.0 up to
         ' about 13.33 in. Example: 10 in gives 0.9, so the ratio is 1.0; 20 in gives 1.2. This
-        ' value, dblSectArea and dblSectModulus use the starting thickness, and the loop does not
-        ' recompute them.
+        ' value, dblSectArea and dblSectModulus start from the input thickness and are recomputed
+        ' whenever the wall is thickened.
         dblSectionRatio = Max(0.6 + 0.03 * dblIntWallThick, 1.0#)
         ' With f'c = 4.0 this gives 0.24 * 2 = 0.48, and 0.8 of it (0.384) is the tension
         ' threshold in the crack check.
@@ -830,6 +830,7 @@ Partial Module ConcreteDesign
                 ' entry is chosen. intCritSpacingNo is reset on every thickness attempt, so each
                 ' attempt searches the table from index 0.
                 BarData.dblSpacing = 1.0#
+                dblReqdSpacing = 0.0#
                 ' The test is strict: a wall exactly 18 in thick still allows 18 in spacing.
                 If (dblIntWallThick > 18.0#) Then
                     dblMaxSpacing = 12.0#
@@ -838,8 +839,8 @@ Partial Module ConcreteDesign
                 End If
 
                 ' The loop repeats until the per-face spacing (2 * table spacing) is within the
-                ' required crack spacing and fs is within dblReinfStressLimit. On the first
-                ' thickness attempt dblReqdSpacing is still 0, so with the 1.0 spacing set above
+                ' required crack spacing and fs is within dblReinfStressLimit. On every
+                ' thickness attempt dblReqdSpacing starts at 0, so with the 1.0 spacing set above
                 ' the condition holds and the body runs at least once.
                 If (bIsCrackSpaceOK = True) Then
 
@@ -889,9 +890,9 @@ Partial Module ConcreteDesign
                         If (2.0# * BarData.dblSpacing > dblReqdSpacing) Then
                             OutputSt = OutputSt & _
                                        "Spacing exceeds maximum.  Check next least-weight reinforcing size and spacing." & vbNewLine & vbNewLine
-                            ' Because 2 * (dblAs + 0.01) always exceeds the current entry's area,
+                            ' Because 2 * (dblAs / 2 + 0.01) always exceeds the current entry's area,
                             ' the search must move past this entry to a heavier one.
-                            dblReqdAsTens = dblAs + 0.01
+                            dblReqdAsTens = dblAs / 2.0# + 0.01
                         ElseIf (MyCrackControl.dblWorkingStress_fs > dblReinfStressLimit) Then
                             OutputSt = OutputSt & "fss exceeds service level stress limit (" & dblReinfStressLimit.ToString("0.0") & " ksi)." & vbNewLine
                             OutputSt = OutputSt & "Check next least-weight reinforcing size and spacing." & vbNewLine & vbNewLine
@@ -943,6 +944,9 @@ Partial Module ConcreteDesign
                 dblIntWallThick = dblIntWallThick + 0.5
                 TopColumnProps.dblSecHeight = dblIntWallThick
                 BtmColumnProps.dblSecHeight = dblIntWallThick
+                dblSectionRatio = Max(0.6 + 0.03 * dblIntWallThick, 1.0#)
+                dblSectArea = dblIntWallThick * 12.0#
+                dblSectModulus = 2.0# * dblIntWallThick ^ 2.0#
                 OutputSt = OutputSt & "--> Increase exterior wall by 0.5 in. to " & _
                            dblIntWallThick.ToString("0.00") & " in." & vbNewLine
                 ' Past dblMaxMembThick the loop is left with the thickness already above the
