@@ -1183,6 +1183,9 @@ Partial Module ConcreteDesign
                     sExcp2 = ex
                     bIsDesignComplete = False
                     dblEWallThk = dblEWallThk + 0.5
+                    dblWorkStressMax = System.Math.Max(0.6 + 0.03 * dblEWallThk, 1.0)
+                    dblArea = dblEWallThk * 12
+                    dblInertia = 2 * dblEWallThk ^ 2
                     m_strReports = m_strReports + "--> Increase exterior wall by 0.5 in. to " + dblEWallThk.ToString("0.00") + " in." + Chr(13) + Chr(10)
                     If dblEWallThk <= MyGeometry.dblMaxMembThick Then
                         m_strReports += "Check to see if design requirements can be satisfied with new wall thickness." + Chr(13) + Chr(10) + Chr(13) + Chr(10)
@@ -1315,7 +1318,7 @@ Partial Module ConcreteDesign
                 m_strReports += "--> Check maximum reinforcing requirements for slab near exterior wall." & Chr(13) & Chr(10)
                 If MyExtWallDesign.FinalDsn.kBar.dblAsProv > dblRhoMaxAs Then
                     ' Rounds up to the next 0.5 in., so 12.2 becomes 12.5.
-                    dblReqdSlabThick = System.Math.Ceiling((0.634 * MyMaterials.dblRhoBalanced * 12.0 + 0.5 * BarDiameter(MyExtWallDesign.FinalDsn.kBar.iBarSize) + dblEdgeClTopOfSlab) * 2.0) / 2.0
+                    dblReqdSlabThick = System.Math.Ceiling((MyExtWallDesign.FinalDsn.kBar.dblAsProv / (0.634 * MyMaterials.dblRhoBalanced * 12.0) + 0.5 * BarDiameter(MyExtWallDesign.FinalDsn.kBar.iBarSize) + dblEdgeClTopOfSlab) * 2.0) / 2.0
                     m_strReports = m_strReports + "Reinforcing area provided = " + MyExtWallDesign.FinalDsn.kBar.dblAsProv.ToString("0.000") + " in^2 > Max. reinforcing area to be considered" & Chr(13) & Chr(10) + "tension-controlled = " + dblRhoMaxAs.ToString("0.000") + " in^2" & Chr(13) & Chr(10)
                     m_strReports = m_strReports + "<< Increase slab thickness to " + dblReqdSlabThick.ToString("0.00") + " in. >>" & Chr(13) & Chr(10) & Chr(13) & Chr(10)
                 Else
@@ -1329,7 +1332,7 @@ Partial Module ConcreteDesign
                 dblRhoMaxAs = 0.634 * MyMaterials.dblRhoBalanced * 12.0 * dblEffDepthOfShear
                 m_strReports += "--> Check maximum reinforcing requirements for floor near exterior wall." & Chr(13) & Chr(10)
                 If MyExtWallDesign.FinalDsn.mBar.dblAsProv > dblRhoMaxAs Then
-                    dblReqdFloorThick = System.Math.Ceiling((0.634 * MyMaterials.dblRhoBalanced * 12.0 + 0.5 * BarDiameter(MyExtWallDesign.FinalDsn.mBar.iBarSize) + dblEdgeClBotOfFloor) * 2.0) / 2.0
+                    dblReqdFloorThick = System.Math.Ceiling((MyExtWallDesign.FinalDsn.mBar.dblAsProv / (0.634 * MyMaterials.dblRhoBalanced * 12.0) + 0.5 * BarDiameter(MyExtWallDesign.FinalDsn.mBar.iBarSize) + dblEdgeClBotOfFloor) * 2.0) / 2.0
                     m_strReports = m_strReports + "Reinforcing area provided = " + MyExtWallDesign.FinalDsn.mBar.dblAsProv.ToString("0.000") + " in^2 > Max. reinforcing area to be considered" & Chr(13) & Chr(10) + "tension-controlled = " + dblRhoMaxAs.ToString("0.000") + " in^2" & Chr(13) & Chr(10)
                     m_strReports = m_strReports + "<< Increase floor thickness to " + dblReqdFloorThick.ToString("0.00") + " in. >>" & Chr(13) & Chr(10) & Chr(13) & Chr(10)
                 Else
