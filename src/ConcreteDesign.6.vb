@@ -510,7 +510,7 @@ Partial Module ConcreteDesign
                 End If
 
                 'AASHTO LRFD Art. 5.6.3.1(2).  Make sure reinforcing is not tension-controlled.
-                If dblOpt_BarArea_in2(iControlBarNum) > dblMaxAreaForTensionControl Then
+                If (BarArea(iReinfSizeA) + dblOpt_BarArea_in2(iControlBarNum)) * 12 / (dblReinfSpacing * 2) > dblMaxAreaForTensionControl Then
                     strReport = strReport & "Required reinforcing exceeds maximum area for tension-controlled section." & vbCrLf
                     Throw MyError
                 End If
@@ -578,6 +578,7 @@ Partial Module ConcreteDesign
         MyFlexReinf.dblSpacing = dblReinfSpacing
         MyFlexReinf.bIsSectionThicknessAdequate = bIsWallThicknessOK
         MyFlexReinf.dblSerMoment = dblSerMoment
+        MyFlexReinf.dblSerAxialForce = dblSerAxialForce
         MyFlexReinf.strReport = strReport
         Return MyFlexReinf
 
