@@ -1104,8 +1104,8 @@ Partial Module DesignCheck
                 intLenTrans = Floor(MyGeometry.dblCellSpan * MyGeometry.iNoOfCells + MyGeometry.dblIntWallThick * (MyGeometry.iNoOfCells - 1) + (MyGeometry.dblExtWallThick + MyGeometry.dblFloorExtension - MyConcreteCover.dblEndClTransvBar) * 2)
                 strResult &= "--> m6 - Floor, Bott. Trans." & vbNewLine
                 'Error Checks
-                If intLenTrans <= MyReinfTable.m6.iFullLength Then
-                    strResult &= "Required Length = " & StdFun.ConvertInchsToFeetInches(intLenTrans) & " <= Provided Length = " & StdFun.ConvertInchsToFeetInches(MyReinfTable.m6.iFullLength) & vbNewLine
+                If intLenTrans = MyReinfTable.m6.iFullLength Then
+                    strResult &= "Required Length = " & StdFun.ConvertInchsToFeetInches(intLenTrans) & " = Provided Length = " & StdFun.ConvertInchsToFeetInches(MyReinfTable.m6.iFullLength) & vbNewLine
                     strResult &= "<< Provided length is correct. >>" & vbNewLine & vbNewLine
                 ElseIf intLenTrans < MyReinfTable.m6.iFullLength Then
                     strResult &= "Required Length = " & StdFun.ConvertInchsToFeetInches(intLenTrans) & " < Provided Length = " & StdFun.ConvertInchsToFeetInches(MyReinfTable.m6.iFullLength) & vbNewLine
