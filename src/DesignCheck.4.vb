@@ -231,7 +231,7 @@ Partial Module DesignCheck
         ColDetail2.dbl_dTens = MyReinfTable.a2.dbl_de
         ColDetail2.dbl_dComp = MyGeometry.dblIntWallThick - MyReinfTable.a2.dbl_de
         ' - Evaluate column design
-        ResultSet13t = GetColumnDesignCheck(MyResistFactors, MyMaterials, MyCulvOptions, ColDetail2, dblCritSect_StrengthIII, dblCritSect_ServiceIII, iStr2Loc, MyLoadFactors.dblExposureFactorWalls, MyReinfTable.a2.dblSpacing)
+        ResultSet13t = GetColumnDesignCheck(MyResistFactors, MyMaterials, MyCulvOptions, ColDetail2, dblCritSect_StrengthIII, dblCritSect_ServiceIII, iStr2Loc, MyLoadFactors.dblExposureFactorWalls, MyReinfTable.a2.dblSpacing * 2)
         ' - Report
         strReport = strReport & "--> Critical section is at " & dblInteriorWallBottomCritical.ToString("0.000") & " point." & vbNewLine
         ' The bottom report prints the same per-face spacing as the top, twice the a2 table
