@@ -62,7 +62,6 @@ Partial Module DesignCheck
         If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-            bSatisfied = True
         Else
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -97,7 +96,6 @@ Partial Module DesignCheck
         If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-            bSatisfied = True
         Else
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -140,7 +138,6 @@ Partial Module DesignCheck
         If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-            bSatisfied = True
         Else
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -184,7 +181,6 @@ Partial Module DesignCheck
             If MyReinfData.dblSpacing * 2 <= dblMaxProvSpacing Then
                 strReport += ("Prov. Spacing = " + (MyReinfData.dblSpacing * 2).ToString("0.0") + " in. <= " +
                               "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-                bSatisfied = True
             Else
                 strReport += ("Prov. Spacing = " + (MyReinfData.dblSpacing * 2).ToString("0.0") + " in. > " +
                               "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -225,7 +221,6 @@ Partial Module DesignCheck
                     If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
                         strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                                       "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-                        bSatisfied = True
                     Else
                         strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                                       "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -260,7 +255,6 @@ Partial Module DesignCheck
                     If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
                         strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                                       "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-                        bSatisfied = True
                     Else
                         strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                                       "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -298,7 +292,6 @@ Partial Module DesignCheck
         If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-            bSatisfied = True
         Else
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -316,9 +309,9 @@ Partial Module DesignCheck
         strReport += "--> Check longitudinal reinforcing in top of floor (f1)." + vbNewLine
         strReport += ("Provided reinforcing is #" + MyReinfData.iBarSize.ToString + " @ " +
                       MyReinfData.dblSpacing.ToString("0.0") + " in.") + vbNewLine
-        dblAsReqd = ConcreteDesign.GetShrinkAndTempReinf(MyGeometry.dblSlabThick - MyGeometry.dblIntegralWearThick,
+        dblAsReqd = ConcreteDesign.GetShrinkAndTempReinf(MyGeometry.dblFloorThick - MyGeometry.dblMudMatThick,
                                           MyGeometry.dblCellSpan, MyMaterials)
-        dblMaxProvSpacing = Math.Min((MyGeometry.dblSlabThick - MyGeometry.dblIntegralWearThick) * 3, 18)
+        dblMaxProvSpacing = Math.Min((MyGeometry.dblFloorThick - MyGeometry.dblMudMatThick) * 3, 18)
         If dblAsReqd <= MyReinfData.dblAsProv Then
             strReport += ("As Prov. = " + MyReinfData.dblAsProv.ToString("0.000") + " in^2 >= " +
                           "As Reqd. = " + dblAsReqd.ToString("0.000") + " in^2") + vbNewLine
@@ -331,7 +324,6 @@ Partial Module DesignCheck
         If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-            bSatisfied = True
         Else
             strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -372,7 +364,6 @@ Partial Module DesignCheck
         If MyReinfData.dblSpacing * 2 <= dblMaxProvSpacing Then
             strReport += ("Prov. Spacing = " + (MyReinfData.dblSpacing * 2).ToString("0.0") + " in. <= " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-            bSatisfied = True
         Else
             strReport += ("Prov. Spacing = " + (MyReinfData.dblSpacing * 2).ToString("0.0") + " in. > " +
                           "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -415,7 +406,6 @@ Partial Module DesignCheck
                 If MyReinfData.dblSpacing * 2 <= dblMaxProvSpacing Then
                     strReport += ("Prov. Spacing = " + (MyReinfData.dblSpacing * 2).ToString("0.0") + " in. <= " +
                                   "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-                    bSatisfied = True
                 Else
                     strReport += ("Prov. Spacing = " + (MyReinfData.dblSpacing * 2).ToString("0.0") + " in. > " +
                                   "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
@@ -454,7 +444,6 @@ Partial Module DesignCheck
             If MyReinfData.dblSpacing <= dblMaxProvSpacing Then
                 strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. <= " +
                               "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
-                bSatisfied = True
             Else
                 strReport += ("Prov. Spacing = " + MyReinfData.dblSpacing.ToString("0.0") + " in. > " +
                               "Reqd. Spacing = " + dblMaxProvSpacing.ToString("0.0") + "in.") + vbNewLine
