@@ -1166,6 +1166,10 @@ Partial Module DesignCheck
                                                       iIndex - 1, iIndex) / 10
                 End If
 
+                ' This update comes before iDim1 is fixed, so it carries into the k3 length and
+                ' the R dimension below.
+                dblBarSpan = Min(dblBarSpan, GetLongitReinfCheck(MyResistFactors, MyMaterials, MySectionForces, MyVehicleList, dblBarSpan, MyReinfTable.k1.dblAsProv, dblDv_k1, 1))
+
                 'Extension of k3 beyond the cutoff point
                 dblYcStr = Max(Max(MyReinfTable.k3.dbl_de, 15 * BarDiameter(MyReinfTable.k3.iBarSize)), MyGeometry.dblCellSpan / 20)
 
@@ -1179,10 +1183,6 @@ Partial Module DesignCheck
                                                                   MyConcreteCover.dblEdgeClTypical, MyConcreteCover.dblEdgeClTypical + _
                                                                   MyReinfTable.k3.dblDiameter / 2, _
                                                                   MyMaterials))))
-
-                ' This update comes after iDim1 is fixed, so it does not change the k3 length or
-                ' the R dimension below.
-                dblBarSpan = Min(dblBarSpan, GetLongitReinfCheck(MyResistFactors, MyMaterials, MySectionForces, MyVehicleList, dblBarSpan, MyReinfTable.k1.dblAsProv, dblDv_k1, 1))
 
                 'Required length
                 iDim = MyStructAnalysis.dblMembLength(1) - 2 * iDim1
@@ -1222,8 +1222,8 @@ Partial Module DesignCheck
                 'Required length
                 iDim = Floor(MyGeometry.dblCellSpan * MyGeometry.iNoOfCells + MyGeometry.dblIntWallThick * (MyGeometry.iNoOfCells - 1) + (MyGeometry.dblExtWallThick - MyConcreteCover.dblEndClTransvBar) * 2)
                 strReport += "--> k6 - Slab, Top Trans." & vbCrLf
-                If iDim <= MyReinfTable.k6.iFullLength Then
-                    strReport += "Required Length = " & MyStdFun.ConvertInchsToFeetInches(iDim) & " <= Provided Length = " & MyStdFun.ConvertInchsToFeetInches(MyReinfTable.k6.iFullLength) & vbCrLf
+                If iDim = MyReinfTable.k6.iFullLength Then
+                    strReport += "Required Length = " & MyStdFun.ConvertInchsToFeetInches(iDim) & " = Provided Length = " & MyStdFun.ConvertInchsToFeetInches(MyReinfTable.k6.iFullLength) & vbCrLf
                     strReport += "<< Provided length is correct. >>" & vbCrLf & vbCrLf
                 ElseIf iDim < MyReinfTable.k6.iFullLength Then
                     strReport += "Required Length = " & MyStdFun.ConvertInchsToFeetInches(iDim) & " < Provided Length = " & MyStdFun.ConvertInchsToFeetInches(MyReinfTable.k6.iFullLength) & vbCrLf
