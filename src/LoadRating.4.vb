@@ -388,9 +388,9 @@ Partial Module LoadRating
             ' LRFR value includes the compression resistance factor; the LFR value does not. For
             ' example, 12 in × 12 × 4 ksi = 576 kip, or 432 kip with a factor of 0.75, which gives
             ' a 43.2 kip threshold.
-            TTLAxial = MyResistFactors.dblPhiComp * MyGeometry.dblExtWallThick * 12 * MyMaterials.dblConcCompStr
+            TTLAxial = MyResistFactors.dblPhiComp * MyGeometry.dblIntWallThick * 12 * MyMaterials.dblConcCompStr
         Else
-            TTLAxial = MyGeometry.dblExtWallThick * 12 * MyMaterials.dblConcCompStr
+            TTLAxial = MyGeometry.dblIntWallThick * 12 * MyMaterials.dblConcCompStr
         End If
 
         ' Only Case 1, the maximum compression case, decides whether axial load is neglected.
