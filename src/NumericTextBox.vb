@@ -72,7 +72,7 @@ Public Class NumericTextBox
         ' Mono's Form.Close validates every box of the form, hidden ones too; Windows checks none
         ' of those, so a hidden box is left alone.
         If Not Visible Then Exit Sub
-        If IsNumeric(Text) Then
+        If IsNumeric(Text) OrElse Me.ReadOnly Then
             e.Cancel = False
         Else
             ' Cancelling keeps focus in the box until the text is numeric.
@@ -101,6 +101,7 @@ Public Class NumericTextBox
             m_DataErrExists = True
         Else
             BackColor = m_OrigBackColor
+            m_DataErrExists = False
 
             Value = Val(Text)
             If CheckRange Then
