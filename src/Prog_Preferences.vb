@@ -23,8 +23,9 @@ Public Class Prog_Preferences
     End Sub
 
     Private Sub Verify_ReportPath()
-        Dim Dir_Info As New System.IO.DirectoryInfo(m_ReportPath)
-        If Not Dir_Info.Exists Then MsgBox("The path for program preference 'Report Path' does not exist.  Please select a valid path in the Preferences in the Edit menu.", 0 & 16, "CulvertCalc Program Error")
+        Dim Dir_Info As System.IO.DirectoryInfo = Nothing
+        If Not String.IsNullOrEmpty(m_ReportPath) Then Dir_Info = New System.IO.DirectoryInfo(m_ReportPath)
+        If Dir_Info Is Nothing OrElse Not Dir_Info.Exists Then MsgBox("The path for program preference 'Report Path' does not exist.  Please select a valid path in the Preferences in the Edit menu.", 0 & 16, "CulvertCalc Program Error")
     End Sub
 
     Public Sub Save_Preferences(ByVal ApplicationName As String)
