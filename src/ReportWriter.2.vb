@@ -662,13 +662,17 @@ Partial Module ReportWriter
                     Case 60
                         strOutput = strOutput & "400 MPa (60 ksi)" & vbCrLf
                 End Select
-                ' In a metric rating, LFR always prints 0.140 kcf here. Unlike the English branch,
-                ' bIsOfficeLoadingUsed is not checked, so the 0.120 kcf case never appears in
-                ' metric. 2240 kg/m3 is 0.140 × 16000, the same factor used for the computed
+                ' In a metric rating, LFR prints a fixed soil unit weight chosen by
+                ' bIsOfficeLoadingUsed, as in the English branch. 2240 kg/m3 is 0.140 × 16000 and
+                ' 1920 kg/m3 is 0.120 × 16000, the same factor used for the computed
                 ' weights.
                 If Not MyCulvert.CulvertOptions.bIsRatingMethodLRFR Then
                     'We are in LFR mode - Set the soil unit weight to a constant value
-                    strOutput = strOutput & "Soil unit weight -" & vbTab & vbTab & vbTab & "2240 kg/m3 (0.140 kcf)" & vbCrLf
+                    If MyCulvert.CulvertOptions.bIsOfficeLoadingUsed Then
+                        strOutput = strOutput & "Soil unit weight -" & vbTab & vbTab & vbTab & "2240 kg/m3 (0.140 kcf)" & vbCrLf
+                    Else
+                        strOutput = strOutput & "Soil unit weight -" & vbTab & vbTab & vbTab & "1920 kg/m3 (0.120 kcf)" & vbCrLf
+                    End If
                 Else
                     'We are in LRFD
                     strOutput = strOutput & "Soil unit weight -" & vbTab & vbTab & vbTab & Math.Round((.dblSoilWt * 1728 * 16000)) & " kg/m3 (" & (.dblSoilWt * 1728).ToString("0.000") & " kcf)" & vbCrLf
