@@ -244,7 +244,11 @@ Public Class StdFun
                                ByVal c As Double) As Double
         'Solve Quadratic for dblLocCritSect and set equal to smallest root
 
-        QuadradicSolverMinRoot = (-b - Sqrt((b ^ 2) - (4 * a * c))) / (2 * a)
+        If a < 0 Then
+            QuadradicSolverMinRoot = (-b + Sqrt((b ^ 2) - (4 * a * c))) / (2 * a)
+        Else
+            QuadradicSolverMinRoot = (-b - Sqrt((b ^ 2) - (4 * a * c))) / (2 * a)
+        End If
 
     End Function
 
