@@ -165,9 +165,8 @@ Public Module VehicleRoutines
         Dim PriorVehicle As cls_Vehicle
         Dim r As MsgBoxResult
         For Each PriorVehicle In CurrentVehicleList
-            ' The name is compared with =, which is case-sensitive here, while the collection key
-            ' is not.
-            If VehicleToAdd.strVehicleName = PriorVehicle.strVehicleName Then
+            ' The name is compared without regard to letter case, as the collection key is.
+            If String.Compare(VehicleToAdd.strVehicleName, PriorVehicle.strVehicleName, True) = 0 Then
                 r = MsgBox(VehicleToAdd.strVehicleName & " already exists. Overwrite existing truck?", MsgBoxStyle.YesNo, "Load Truck Library")
                 If r = MsgBoxResult.Yes Then
                     ' Removal is by key, which frees the name for the Add below.
