@@ -23,10 +23,12 @@ Partial Public Class frm_01_MainAppForm
         Dim MyCtrl As Control
         Dim MyForm As Form
 
-        ' Needs an open MDI child; with none, MyForm is Nothing and reading ActiveControl throws.
+        ' With no open MDI child, MyForm is Nothing and refocusing is skipped.
         MyForm = ActiveMdiChild
-        MyCtrl = MyForm.ActiveControl
-        RefocusCurrentControl(MyForm, MyCtrl)
+        If MyForm IsNot Nothing Then
+            MyCtrl = MyForm.ActiveControl
+            RefocusCurrentControl(MyForm, MyCtrl)
+        End If
 
         With TheCulvert
             ' Overwrites any entered thicknesses with the minimums, so every load rating runs on
