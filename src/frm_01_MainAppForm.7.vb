@@ -66,10 +66,14 @@ Partial Public Class frm_01_MainAppForm
             End With
         Else
             With frm_09_LiveLoad
-                ' Restores the values saved by the locked branch. This happens before the LL
-                ' distribution flag is reset, so the flag reset below has the last word.
-                .cbo_FillInterFactor.SelectedIndex = TheCulvert.Materials.dblTempFillInterFactorIndex
-                .ntxt_FillInterFactor.Text = TheCulvert.Materials.dblTempFillInterFactor
+                ' Restores the values saved by the locked branch, only when the form is still
+                ' locked. This happens before the LL distribution flag is reset, so the flag reset
+                ' below has the last word.
+                Dim bWasLocked As Boolean = .ntxt_TirePatchLength.ReadOnly
+                If bWasLocked Then
+                    .cbo_FillInterFactor.SelectedIndex = TheCulvert.Materials.dblTempFillInterFactorIndex
+                    .ntxt_FillInterFactor.Text = TheCulvert.Materials.dblTempFillInterFactor
+                End If
                 If .cbo_FillInterFactor.SelectedIndex = 2 Then TheCulvert.Materials.dblFillInterFactor = TheCulvert.Materials.dblTempFillInterFactor
                 .lbl_FillInterFactorCbo.Enabled = True
                 .cbo_FillInterFactor.Enabled = True
@@ -88,7 +92,9 @@ Partial Public Class frm_01_MainAppForm
                 .cbo_LLDistCode.Items.Add("LRFD 8th Edition")
                 .cbo_LLDistCode.Enabled = True
 
-                TheCulvert.CulvertOptions.bIsLLDistPerLRFD5thEd = TheCulvert.CulvertOptions.bTempIsLLDistPerLRFD5thEd 'Reset choice (This may be changed after FillInterFactor is changed)
+                If bWasLocked Then
+                    TheCulvert.CulvertOptions.bIsLLDistPerLRFD5thEd = TheCulvert.CulvertOptions.bTempIsLLDistPerLRFD5thEd 'Reset choice (This may be changed after FillInterFactor is changed)
+                End If
 
                 If TheCulvert.CulvertOptions.bIsLLDistPerLRFD5thEd Then
                     .cbo_LLDistCode.SelectedIndex = 0
