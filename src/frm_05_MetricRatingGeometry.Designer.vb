@@ -61,7 +61,7 @@ Partial Class frm_05_MetricRatingGeometry
         Me.ntxt_SlabThick.CheckRange = True
         Me.ntxt_SlabThick.DataErrExists = False
         Me.ntxt_SlabThick.Location = New System.Drawing.Point(4, 92)
-        Me.ntxt_SlabThick.MaxValue = 800!
+        Me.ntxt_SlabThick.MaxValue = 900!
         Me.ntxt_SlabThick.MinValue = 200!
         Me.ntxt_SlabThick.Name = "ntxt_SlabThick"
         Me.ntxt_SlabThick.OriginalBackColor = System.Drawing.Color.Empty
