@@ -45,13 +45,14 @@ Partial Public Class frm_19_RatingReinfInput
             .dblShearEff = 100
         End With
 
-        ' Only flexure efficiency is reset for this section, so its stored shear efficiency keeps
-        ' its current value.
+        ' Shear efficiency is reset for this section as well, although this dialog has no control
+        ' for it.
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt
             .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 6
             .dblFlexEff = 100
+            .dblShearEff = 100
         End With
 
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt
@@ -86,12 +87,13 @@ Partial Public Class frm_19_RatingReinfInput
             .dblShearEff = 100
         End With
 
-        ' As with the slab bottom exterior section, shear efficiency is left unchanged here.
+        ' As with the slab bottom exterior section, shear efficiency is reset here too.
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopExt
             .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 6
             .dblFlexEff = 100
+            .dblShearEff = 100
         End With
 
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopInt
