@@ -48,13 +48,14 @@ Partial Public Class frm_20_MetricRatingReinfInput
             .dblShearEff = 100
         End With
 
-        ' This location sets no shear efficiency default, so Restore Defaults leaves any existing
-        ' shear value unchanged.
+        ' Shear efficiency is reset for this location as well, although this dialog has no
+        ' control for it.
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmExt
             .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
+            .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.SlabRatingBtmInt
             .strBar1 = "4"
@@ -85,13 +86,13 @@ Partial Public Class frm_20_MetricRatingReinfInput
             .dblFlexEff = 100
             .dblShearEff = 100
         End With
-        ' Like the bottom exterior slab location, this one resets only flexure and leaves shear
-        ' efficiency as it was.
+        ' As with the bottom exterior slab location, shear efficiency is reset here too.
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopExt
             .strBar1 = "4"
             .strBar2 = "0"
             .dblSpa = 5.91
             .dblFlexEff = 100
+            .dblShearEff = 100
         End With
         With frm_01_MainAppForm.TheCulvert.FloorRatingTopInt
             .strBar1 = "4"
