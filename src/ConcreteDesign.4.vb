@@ -76,7 +76,7 @@ Partial Module ConcreteDesign
         Dim wr_critpt As Double
         Dim dblFacingDepth As Double
         Dim dblIntWallHeight As Double
-        Dim dblSectionRatio As Double
+        Dim dblMinEccentricity As Double
         Dim dblModOfRupture As Double
         Dim dblSectArea As Double
         Dim dblSectModulus As Double
@@ -135,11 +135,11 @@ Partial Module ConcreteDesign
         ' depend on wall thickness, so they are set once before the loop.
         dblFacingDepth = dblSlabThick - dblIntegralWearThick
         dblIntWallHeight = dblFloorThick - dblMudMatThick
-        ' dblSectionRatio is 0.6 + 0.03 * thickness, never below 1.0, and it stays at 1.0 up to
+        ' dblMinEccentricity is 0.6 + 0.03 * thickness, never below 1.0, and it stays at 1.0 up to
         ' about 13.33 in. Example: 10 in gives 0.9, so the ratio is 1.0; 20 in gives 1.2. This
         ' value, dblSectArea and dblSectModulus start from the input thickness and are recomputed
         ' whenever the wall is thickened.
-        dblSectionRatio = Max(0.6 + 0.03 * dblIntWallThick, 1.0#)
+        dblMinEccentricity = Max(0.6 + 0.03 * dblIntWallThick, 1.0#)
         ' With f'c = 4.0 this gives 0.24 * 2 = 0.48, and 0.8 of it (0.384) is the tension
         ' threshold in the crack check.
         dblModOfRupture = 0.24 * Sqrt(MyMaterials.dblConcCompStr)
@@ -430,13 +430,13 @@ Partial Module ConcreteDesign
             '*** Adjust force effects for haunching, use straight line.
 
             For i = 0 To iNumPts
-                ' Each moment is raised to at least the axial force times dblSectionRatio.
+                ' Each moment is raised to at least the axial force times dblMinEccentricity.
                 ' Example: axial 30 gives a moment of at least 30 with a ratio of 1.0, and at
                 ' least 36 with 1.2. A negative axial force gives a negative product, so the
                 ' moment stays as read. Only rows 0 to iNumPts are adjusted, matching the rows
                 ' filled above.
                 DesignForce(i, 1) = Max(DesignForce(i, 1), _
-                                    DesignForce(i, 0) * dblSectionRatio)
+                                    DesignForce(i, 0) * dblMinEccentricity)
             Next
 
             '*************************
@@ -674,9 +674,9 @@ Partial Module ConcreteDesign
             '*** Adjust force effects for haunching, use straight line.
 
             For i = 0 To iNumPts
-                ' Uses the same minimum and the same dblSectionRatio as the top section.
+                ' Uses the same minimum and the same dblMinEccentricity as the top section.
                 DesignForceBtm(i, 1) = Max(DesignForceBtm(i, 1), _
-                                       DesignForceBtm(i, 0) * dblSectionRatio)
+                                       DesignForceBtm(i, 0) * dblMinEccentricity)
             Next
 
             '*** Generate column strengths for the top and bottom sections.
@@ -944,7 +944,7 @@ Partial Module ConcreteDesign
                 dblIntWallThick = dblIntWallThick + 0.5
                 TopColumnProps.dblSecHeight = dblIntWallThick
                 BtmColumnProps.dblSecHeight = dblIntWallThick
-                dblSectionRatio = Max(0.6 + 0.03 * dblIntWallThick, 1.0#)
+                dblMinEccentricity = Max(0.6 + 0.03 * dblIntWallThick, 1.0#)
                 dblSectArea = dblIntWallThick * 12.0#
                 dblSectModulus = 2.0# * dblIntWallThick ^ 2.0#
                 OutputSt = OutputSt & "--> Increase exterior wall by 0.5 in. to " & _

@@ -103,7 +103,7 @@ Partial Module ConcreteDesign
         Dim dblCritSecBtm As Double         'Location of critical section at bottom of wall.
         Dim dblSlabRein_de As Double        'Depth of slab reinforcing.
         Dim dblFloorRein_de As Double       'Depth of floor reinforcing.
-        Dim dblWorkStressMax As Double      'Factor on axial force for minimum moment.
+        Dim dblMinEccentricity As Double      'Factor on axial force for minimum moment.
         Dim dblTensStress As Double
         Dim dblForces_T(11, 1) As Double    'Axial forces and moments at top of wall.
         Dim dblForcesSer_T(3, 1) As Double  'Service axial forces and moments at top of wall.
@@ -217,14 +217,14 @@ Partial Module ConcreteDesign
         ' Minimum eccentricity in inches: 0.6 + 0.03*h, but never less than 1.0. Multiplied by the
         ' axial force, it sets a floor under every design moment. A 12 in. wall gives 0.96, raised
         ' to 1.0; a 20 in. wall gives 1.2.
-        dblWorkStressMax = System.Math.Max(0.6 + 0.03 * dblEWallThk, 1.0)
+        dblMinEccentricity = System.Math.Max(0.6 + 0.03 * dblEWallThk, 1.0)
         ' 0.24*sqrt(f'c), with f'c in ksi. For 4 ksi this is 0.48 ksi, and the crack-control
         ' triggers below compare against 80% of it, 0.384 ksi.
         dblTensStress = 0.24 * Math.Sqrt(MyMaterials.dblConcCompStr)
-        Dim dblArea As Double = dblEWallThk * 12
-        ' Named dblInertia, but the value is the section modulus of a 12 in. strip: b*h^2/6 =
+        Dim dblSectArea As Double = dblEWallThk * 12
+        ' The section modulus of a 12 in. strip: b*h^2/6 =
         ' 12*h^2/6 = 2*h^2. A 10 in. wall gives 200 in^3 here and an area of 120 in^2 above.
-        Dim dblInertia As Double = 2 * dblEWallThk ^ 2
+        Dim dblSectModulus As Double = 2 * dblEWallThk ^ 2
 
         'Determine number of load cases required.
         bAreMoreIterationsReqd = False
@@ -296,7 +296,7 @@ Partial Module ConcreteDesign
                 ' eccentricity. Only rows 0 to iLastVehIndex are touched. GetColumnDesign receives
                 ' iLastVehIndex, so it reads the same range.
                 For I = 0 To iLastVehIndex
-                    dblForces_T(I, 1) = System.Math.Max(dblForces_T(I, 1), dblForces_T(I, 0) * dblWorkStressMax)
+                    dblForces_T(I, 1) = System.Math.Max(dblForces_T(I, 1), dblForces_T(I, 0) * dblMinEccentricity)
                 Next
 
                 'Mid-height of wall.
@@ -341,7 +341,7 @@ Partial Module ConcreteDesign
                 End If
 
                 For I = 0 To iLastVehIndex
-                    dblForces_M(I, 1) = System.Math.Max(dblForces_M(I, 1), dblForces_M(I, 0) * dblWorkStressMax)
+                    dblForces_M(I, 1) = System.Math.Max(dblForces_M(I, 1), dblForces_M(I, 0) * dblMinEccentricity)
                 Next
 
                 'Bottom portion of wall.
@@ -388,7 +388,7 @@ Partial Module ConcreteDesign
                 End If
 
                 For I = 0 To iLastVehIndex
-                    dblForces_B(I, 1) = System.Math.Max(dblForces_B(I, 1), dblForces_B(I, 0) * dblWorkStressMax)
+                    dblForces_B(I, 1) = System.Math.Max(dblForces_B(I, 1), dblForces_B(I, 0) * dblMinEccentricity)
                 Next
 
                 'Define the column properties for the exterior wall.
@@ -616,7 +616,7 @@ Partial Module ConcreteDesign
                                 m_strReports += "--> Check crack control requirements for top of wall per AASHTO LRFD Art. 5.6.7" & Chr(13) & Chr(10)
                                 bCheckCrackControl = False
                                 For K = 0 To 2
-                                    If dblForcesSer_T(K, 0) / dblArea - dblForcesSer_T(K, 1) / dblInertia < -0.8 * dblTensStress Then
+                                    If dblForcesSer_T(K, 0) / dblSectArea - dblForcesSer_T(K, 1) / dblSectModulus < -0.8 * dblTensStress Then
                                         bCheckCrackControl = True
                                         Exit For
                                     End If
@@ -675,7 +675,7 @@ Partial Module ConcreteDesign
                                 m_strReports += "Art. 5.6.7" & Chr(13) & Chr(10)
                                 bCheckCrackControl = False
                                 For K = 0 To 2
-                                    If dblForcesSer_B(K, 0) / dblArea - dblForcesSer_B(K, 1) / dblInertia < -0.8 * dblTensStress Then
+                                    If dblForcesSer_B(K, 0) / dblSectArea - dblForcesSer_B(K, 1) / dblSectModulus < -0.8 * dblTensStress Then
                                         bCheckCrackControl = True
                                         Exit For
                                     End If
@@ -1037,7 +1037,7 @@ Partial Module ConcreteDesign
                                 m_strReports += "--> Check crack control requirements for mid-height of wall per AASHTO LRFD" & Chr(13) & Chr(10) & "Art. 5.6.7" & Chr(13) & Chr(10)
                                 bCheckCrackControl = False
                                 For K = 0 To 2
-                                    If dblForcesSer_M(K, 0) / dblArea - dblForcesSer_M(K, 1) / dblInertia < -0.8 * dblTensStress Then
+                                    If dblForcesSer_M(K, 0) / dblSectArea - dblForcesSer_M(K, 1) / dblSectModulus < -0.8 * dblTensStress Then
                                         bCheckCrackControl = True
                                         Exit For
                                     End If
@@ -1183,9 +1183,9 @@ Partial Module ConcreteDesign
                     sExcp2 = ex
                     bIsDesignComplete = False
                     dblEWallThk = dblEWallThk + 0.5
-                    dblWorkStressMax = System.Math.Max(0.6 + 0.03 * dblEWallThk, 1.0)
-                    dblArea = dblEWallThk * 12
-                    dblInertia = 2 * dblEWallThk ^ 2
+                    dblMinEccentricity = System.Math.Max(0.6 + 0.03 * dblEWallThk, 1.0)
+                    dblSectArea = dblEWallThk * 12
+                    dblSectModulus = 2 * dblEWallThk ^ 2
                     m_strReports = m_strReports + "--> Increase exterior wall by 0.5 in. to " + dblEWallThk.ToString("0.00") + " in." + Chr(13) + Chr(10)
                     If dblEWallThk <= MyGeometry.dblMaxMembThick Then
                         m_strReports += "Check to see if design requirements can be satisfied with new wall thickness." + Chr(13) + Chr(10) + Chr(13) + Chr(10)
