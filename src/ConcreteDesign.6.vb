@@ -57,7 +57,7 @@ Partial Module ConcreteDesign
 
         ' True means every check passed. The Catch sets it False, and it is returned as
         ' bIsSectionThicknessAdequate.
-        Dim bIsWallTooThin As Boolean = True
+        Dim bIsWallThicknessOK As Boolean = True
 
         Dim iControlBarNum As Integer = 0
 
@@ -317,7 +317,7 @@ Partial Module ConcreteDesign
         Catch MyError
 
             strReport = strReport & "Member thickness will need to be increased." & vbCrLf & vbCrLf
-            bIsWallTooThin = False
+            bIsWallThicknessOK = False
         End Try
 
         Dim MyFlexReinf As cls_FlexReinf = New cls_FlexReinf
@@ -325,7 +325,7 @@ Partial Module ConcreteDesign
         MyFlexReinf.iSizeA = iBarSizeA
         MyFlexReinf.iSizeB = iBarSizeB
         MyFlexReinf.dblSpacing = dblReinfSpacing
-        MyFlexReinf.bIsSectionThicknessAdequate = bIsWallTooThin
+        MyFlexReinf.bIsSectionThicknessAdequate = bIsWallThicknessOK
         MyFlexReinf.dblSerMoment = dblSerMoment
         MyFlexReinf.dblSerAxialForce = dblSerAxialForce
         MyFlexReinf.strReport = strReport
