@@ -30,7 +30,7 @@ Partial Public Class frm_20_MetricRatingReinfInput
     Private Sub btn_UpdateCritSec_Click(sender As Object, e As EventArgs) Handles btn_UpdateCritSec.Click
         Dim StdFun As New StdFun
         Dim SlabThick, SectionCutDistance As Double
-        Dim EffDepth, dblRho As Double
+        Dim EffDepth, dblAsPerFt As Double
         Dim _dblAsPt1 As Double
         Dim strResults As String
 
@@ -65,15 +65,15 @@ Partial Public Class frm_20_MetricRatingReinfInput
 
 
             EffDepth = .Geometry.dblSlabThick - .ConcreteCover.dblEdgeClTopOfSlab - Math.Max(LoadRating.RatingBarDiameter(.SlabRatingTopCorner.strBar1), LoadRating.RatingBarDiameter(.SlabRatingTopCorner.strBar2)) / 2
-            ' Despite the name, this is steel area per 12 in strip, not a ratio. For example, two
+            ' Steel area per 12 in strip, not a ratio. For example, two
             ' bars of 0.31 in² at 6 in spacing give 0.62 × 12 / 6 = 1.24 in²/ft.
-            dblRho = (LoadRating.RatingBarArea(.SlabRatingTopCorner.strBar1) + LoadRating.RatingBarArea(.SlabRatingTopCorner.strBar2)) * 12 / .SlabRatingTopCorner.dblSpa
+            dblAsPerFt = (LoadRating.RatingBarArea(.SlabRatingTopCorner.strBar1) + LoadRating.RatingBarArea(.SlabRatingTopCorner.strBar2)) * 12 / .SlabRatingTopCorner.dblSpa
             ' Shear depth per foot of width: the larger of d - a/2 and the floor max(0.9d, 0.72h),
             ' where a = As·fy / (0.85·f'c·12). For example, d = 10 in and As = 1.24 in²/ft, with
             ' fy = 60 and f'c = 4, give a = 1.82 in and d - a/2 = 9.09 in, above 0.9d = 9.0 in. A
             ' spacing of zero gives an infinite As, so the first term drops out and the floor
             ' governs.
-            _dblAsPt1 = Math.Max(EffDepth - dblRho * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
+            _dblAsPt1 = Math.Max(EffDepth - dblAsPerFt * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
             SectionCutDistance = StdFun.FindCritPt(.Geometry, .CulvertOptions, .StructAnalysis, SlabThick, _dblAsPt1, "Slab - Corner - Shear")
 
             SectionCutDistance = .Geometry.dblExtWallThick / 2 + SectionCutDistance * .StructAnalysis.dblMembLength(0)
@@ -89,8 +89,8 @@ Partial Public Class frm_20_MetricRatingReinfInput
                 strResults = strResults & "Flexure - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf
 
                 EffDepth = .Geometry.dblSlabThick - .ConcreteCover.dblEdgeClTopOfSlab - Math.Max(LoadRating.RatingBarDiameter(.SlabRatingTopLtWall.strBar1), LoadRating.RatingBarDiameter(.SlabRatingTopLtWall.strBar2)) / 2
-                dblRho = (LoadRating.RatingBarArea(.SlabRatingTopLtWall.strBar1) + LoadRating.RatingBarArea(.SlabRatingTopLtWall.strBar2)) * 12 / .SlabRatingTopLtWall.dblSpa
-                _dblAsPt1 = Math.Max(EffDepth - dblRho * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
+                dblAsPerFt = (LoadRating.RatingBarArea(.SlabRatingTopLtWall.strBar1) + LoadRating.RatingBarArea(.SlabRatingTopLtWall.strBar2)) * 12 / .SlabRatingTopLtWall.dblSpa
+                _dblAsPt1 = Math.Max(EffDepth - dblAsPerFt * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
                 SectionCutDistance = StdFun.FindCritPt(.Geometry, .CulvertOptions, .StructAnalysis, SlabThick, _dblAsPt1, "Slab - Lt Int Wall - Shear")
                 SectionCutDistance = (1 - SectionCutDistance) * .StructAnalysis.dblMembLength(0)
                 strResults = strResults & "Shear - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf & vbCrLf
@@ -107,8 +107,8 @@ Partial Public Class frm_20_MetricRatingReinfInput
                 strResults = strResults & "Flexure - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf
 
                 EffDepth = .Geometry.dblSlabThick - .ConcreteCover.dblEdgeClTopOfSlab - Math.Max(LoadRating.RatingBarDiameter(.SlabRatingTopRtWall.strBar1), LoadRating.RatingBarDiameter(.SlabRatingTopRtWall.strBar2)) / 2
-                dblRho = (LoadRating.RatingBarArea(.SlabRatingTopRtWall.strBar1) + LoadRating.RatingBarArea(.SlabRatingTopRtWall.strBar2)) * 12 / .SlabRatingTopRtWall.dblSpa
-                _dblAsPt1 = Math.Max(EffDepth - dblRho * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
+                dblAsPerFt = (LoadRating.RatingBarArea(.SlabRatingTopRtWall.strBar1) + LoadRating.RatingBarArea(.SlabRatingTopRtWall.strBar2)) * 12 / .SlabRatingTopRtWall.dblSpa
+                _dblAsPt1 = Math.Max(EffDepth - dblAsPerFt * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
                 SectionCutDistance = StdFun.FindCritPt(.Geometry, .CulvertOptions, .StructAnalysis, SlabThick, _dblAsPt1, "Slab - Rt Int Wall - Shear")
                 SectionCutDistance = SectionCutDistance * .StructAnalysis.dblMembLength(1)
                 strResults = strResults & "Shear - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf & vbCrLf
@@ -128,8 +128,8 @@ Partial Public Class frm_20_MetricRatingReinfInput
             strResults = strResults & "Flexure - " & (SectionCutDistance * 25.4).ToString("0") & " mm from outside face of exterior wall" & vbCrLf
 
             EffDepth = .Geometry.dblFloorThick - .ConcreteCover.dblEdgeClBottomOfFloor - Math.Max(LoadRating.RatingBarDiameter(.FloorRatingBtmCorner.strBar1), LoadRating.RatingBarDiameter(.FloorRatingBtmCorner.strBar2)) / 2
-            dblRho = (LoadRating.RatingBarArea(.FloorRatingBtmCorner.strBar1) + LoadRating.RatingBarArea(.FloorRatingBtmCorner.strBar2)) * 12 / .FloorRatingBtmCorner.dblSpa
-            _dblAsPt1 = Math.Max(EffDepth - dblRho * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
+            dblAsPerFt = (LoadRating.RatingBarArea(.FloorRatingBtmCorner.strBar1) + LoadRating.RatingBarArea(.FloorRatingBtmCorner.strBar2)) * 12 / .FloorRatingBtmCorner.dblSpa
+            _dblAsPt1 = Math.Max(EffDepth - dblAsPerFt * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
             SectionCutDistance = StdFun.FindCritPt(.Geometry, .CulvertOptions, .StructAnalysis, SlabThick, _dblAsPt1, "Floor - Corner - Shear")
             SectionCutDistance = .Geometry.dblExtWallThick / 2 + SectionCutDistance * .StructAnalysis.dblMembLength(2 * .Geometry.iNoOfCells + 1)
             strResults = strResults & "Shear - " & (SectionCutDistance * 25.4).ToString("0") & " mm from outside face of exterior wall" & vbCrLf & vbCrLf
@@ -141,8 +141,8 @@ Partial Public Class frm_20_MetricRatingReinfInput
                 strResults = strResults & "Flexure - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf
 
                 EffDepth = .Geometry.dblFloorThick - .ConcreteCover.dblEdgeClBottomOfFloor - Math.Max(LoadRating.RatingBarDiameter(.FloorRatingBtmLtWall.strBar1), LoadRating.RatingBarDiameter(.FloorRatingBtmLtWall.strBar2)) / 2
-                dblRho = (LoadRating.RatingBarArea(.FloorRatingBtmLtWall.strBar1) + LoadRating.RatingBarArea(.FloorRatingBtmLtWall.strBar2)) * 12 / .FloorRatingBtmLtWall.dblSpa
-                _dblAsPt1 = Math.Max(EffDepth - dblRho * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
+                dblAsPerFt = (LoadRating.RatingBarArea(.FloorRatingBtmLtWall.strBar1) + LoadRating.RatingBarArea(.FloorRatingBtmLtWall.strBar2)) * 12 / .FloorRatingBtmLtWall.dblSpa
+                _dblAsPt1 = Math.Max(EffDepth - dblAsPerFt * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
                 SectionCutDistance = StdFun.FindCritPt(.Geometry, .CulvertOptions, .StructAnalysis, SlabThick, _dblAsPt1, "Floor - Lt Int Wall - Shear")
                 SectionCutDistance = (1 - SectionCutDistance) * .StructAnalysis.dblMembLength(2 * .Geometry.iNoOfCells + 1)
                 strResults = strResults & "Shear - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf & vbCrLf
@@ -155,8 +155,8 @@ Partial Public Class frm_20_MetricRatingReinfInput
                 strResults = strResults & "Flexure - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf
 
                 EffDepth = .Geometry.dblFloorThick - .ConcreteCover.dblEdgeClBottomOfFloor - Math.Max(LoadRating.RatingBarDiameter(.FloorRatingBtmRtWall.strBar1), LoadRating.RatingBarDiameter(.FloorRatingBtmRtWall.strBar2)) / 2
-                dblRho = (LoadRating.RatingBarArea(.FloorRatingBtmRtWall.strBar1) + LoadRating.RatingBarArea(.FloorRatingBtmRtWall.strBar2)) * 12 / .FloorRatingBtmRtWall.dblSpa
-                _dblAsPt1 = Math.Max(EffDepth - dblRho * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
+                dblAsPerFt = (LoadRating.RatingBarArea(.FloorRatingBtmRtWall.strBar1) + LoadRating.RatingBarArea(.FloorRatingBtmRtWall.strBar2)) * 12 / .FloorRatingBtmRtWall.dblSpa
+                _dblAsPt1 = Math.Max(EffDepth - dblAsPerFt * .Materials.dblReinfYieldStr / (0.85 * .Materials.dblConcCompStr * 12) / 2, Math.Max(0.9 * EffDepth, 0.72 * SlabThick))
                 SectionCutDistance = StdFun.FindCritPt(.Geometry, .CulvertOptions, .StructAnalysis, SlabThick, _dblAsPt1, "Floor - Rt Int Wall - Shear")
                 SectionCutDistance = SectionCutDistance * .StructAnalysis.dblMembLength(2 * .Geometry.iNoOfCells + 2)
                 strResults = strResults & "Shear - " & (SectionCutDistance * 25.4).ToString("0") & " mm from centerline of interior wall" & vbCrLf & vbCrLf
