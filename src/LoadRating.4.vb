@@ -33,9 +33,9 @@ Partial Module LoadRating
         Dim ElevAlongWall_ft, ElevAlongSpaTop_ft, ElevAlongSpaBtm_ft As Double
         ' Index 0 is axial force and index 2 is moment; index 1 is never used. In the
         ' two-dimensional arrays the second index is the case, 0 for Case 1 and 1 for Case 2.
-        ' FactoredLL is the exception: there the second index is the live load envelope, 0 for min
+        ' UnfactoredLL is the exception: there the second index is the live load envelope, 0 for min
         ' and 1 for max.
-        Dim DCft(2), DWft(2), EVft(2), EHft(2), LSft(2), FactoredLL(2, 1), DCin(2), DWin(2), EVin(2), EHin(2), LSin(2), _
+        Dim DCft(2), DWft(2), EVft(2), EHft(2), LSft(2), UnfactoredLL(2, 1), DCin(2), DWin(2), EVin(2), EHin(2), LSin(2), _
             FactoredLL2(2, 1), FactoredAxial1(2, 1), FactoredAxial2(2, 1), FactoredAxial3(2, 1) As Double
         Dim Asreqd, dCover, ReinfRatio As Double
         ' This is a scale factor applied to both section height and width, not a height; 1.0 means
@@ -175,15 +175,15 @@ Partial Module LoadRating
                                      MySectionForces.dblSecForcesLS(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 2))
 
         ' The fourth index picks the live load envelope, 0 for min and 1 for max, as the report
-        ' labels show. Despite the name, these values are unfactored; LLInvFact is applied when
+        ' labels show. These values are unfactored; LLInvFact is applied when
         ' FactoredLL2 is built.
-        FactoredLL(2, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(2, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 2, 0), _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 2, 0))
 
-        FactoredLL(2, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(2, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 2, 1), _
@@ -221,13 +221,13 @@ Partial Module LoadRating
                                      MySectionForces.dblSecForcesLS(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 0))
 
         ' Live load axial envelope values, indexed the same way as the moments above.
-        FactoredLL(0, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(0, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 0, 0), _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 0, 0))
 
-        FactoredLL(0, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(0, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 0, 1), _
@@ -286,14 +286,14 @@ Partial Module LoadRating
         ' Live load enters Case 1 only when its min envelope axial is compressive. Its moment
         ' comes from the envelope matching the sign of the permanent moment: max when that is
         ' positive, min otherwise.
-        If FactoredLL(0, 0) <= 0 Then
-            FactoredLL2(0, 0) = LLInvFact * FactoredLL(0, 0)    'Live and Dynamic Load
+        If UnfactoredLL(0, 0) <= 0 Then
+            FactoredLL2(0, 0) = LLInvFact * UnfactoredLL(0, 0)    'Live and Dynamic Load
             ' This test must run before the Abs below, which discards the sign of the permanent
             ' moment.
             If FactoredAxial1(2, 0) > 0 Then
-                FactoredLL2(2, 0) = LLInvFact * FactoredLL(2, 1)
+                FactoredLL2(2, 0) = LLInvFact * UnfactoredLL(2, 1)
             Else
-                FactoredLL2(2, 0) = LLInvFact * FactoredLL(2, 0)
+                FactoredLL2(2, 0) = LLInvFact * UnfactoredLL(2, 0)
             End If
         Else
             ' With tensile live axial, both live axial and live moment drop out of Case 1.
@@ -360,13 +360,13 @@ Partial Module LoadRating
 
         ' Live load enters Case 2 only when its max envelope axial is tensile or zero. The moment
         ' is selected by the same rule as in Case 1.
-        If FactoredLL(0, 1) >= 0 Then
-            FactoredLL2(0, 1) = LLInvFact * FactoredLL(0, 1)    'Live and Dynamic Load
+        If UnfactoredLL(0, 1) >= 0 Then
+            FactoredLL2(0, 1) = LLInvFact * UnfactoredLL(0, 1)    'Live and Dynamic Load
             ' As in Case 1, this sign test has to come before the Abs below.
             If FactoredAxial1(2, 1) > 0 Then
-                FactoredLL2(2, 1) = LLInvFact * FactoredLL(2, 1)
+                FactoredLL2(2, 1) = LLInvFact * UnfactoredLL(2, 1)
             Else
-                FactoredLL2(2, 1) = LLInvFact * FactoredLL(2, 0)
+                FactoredLL2(2, 1) = LLInvFact * UnfactoredLL(2, 0)
             End If
         Else
             FactoredLL2(0, 1) = 0
@@ -412,8 +412,8 @@ Partial Module LoadRating
                                              "EV" & vbTab & vbTab & EVft(0).ToString("0.00") & vbTab & vbTab & EVft(2).ToString("0.0") & vbCrLf & _
                                              "EH" & vbTab & vbTab & EHft(0).ToString("0.00") & vbTab & vbTab & EHft(2).ToString("0.0") & vbCrLf & _
                                              "LS" & vbTab & vbTab & LSft(0).ToString("0.00") & vbTab & vbTab & LSft(2).ToString("0.0") & vbCrLf & _
-                                             "LL+IM (min.)" & vbTab & FactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 0).ToString("0.0") & vbCrLf & _
-                                             "LL+IM (max.)" & vbTab & FactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
+                                             "LL+IM (min.)" & vbTab & UnfactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 0).ToString("0.0") & vbCrLf & _
+                                             "LL+IM (max.)" & vbTab & UnfactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
 
             ' The printed load is the same negated sum as the test above, shown as a positive
             ' compression.
@@ -460,8 +460,8 @@ Partial Module LoadRating
             Else
                 LSin(2) = 0
             End If
-            If FactoredLL(2, 1) > 0 Then
-                FactoredLL2(2, 1) = LLInvFact * FactoredLL(2, 1)    'Live and Dynamic Load
+            If UnfactoredLL(2, 1) > 0 Then
+                FactoredLL2(2, 1) = LLInvFact * UnfactoredLL(2, 1)    'Live and Dynamic Load
             Else
                 FactoredLL2(2, 1) = 0
             End If
@@ -510,8 +510,8 @@ Partial Module LoadRating
             Else
                 LSin(2) = 0
             End If
-            If FactoredLL(2, 0) < 0 Then
-                FactoredLL2(2, 0) = LLInvFact * FactoredLL(2, 0)    'Live and Dynamic Load
+            If UnfactoredLL(2, 0) < 0 Then
+                FactoredLL2(2, 0) = LLInvFact * UnfactoredLL(2, 0)    'Live and Dynamic Load
             Else
                 FactoredLL2(2, 0) = 0
             End If
@@ -628,17 +628,17 @@ Partial Module LoadRating
                                             "LS" & vbTab & vbTab & LSft(0).ToString("0.00") & vbTab & vbTab & LSft(2).ToString("0.0") & vbCrLf
 
             If FactoredAxial1(2, 0) > 0 Then
-                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & FactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 1).ToString("0.0") & vbCrLf
+                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & UnfactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 1).ToString("0.0") & vbCrLf
             Else
-                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & FactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 0).ToString("0.0") & vbCrLf
+                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & UnfactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 0).ToString("0.0") & vbCrLf
             End If
 
             If FactoredAxial1(2, 1) > 0 Then
                 sRatingIntermediateCalcs = sRatingIntermediateCalcs & _
-                                            "LL+IM (Case 2)" & vbTab & FactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
+                                            "LL+IM (Case 2)" & vbTab & UnfactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
             Else
                 sRatingIntermediateCalcs = sRatingIntermediateCalcs & _
-                                            "LL+IM (Case 2)" & vbTab & FactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 0).ToString("0.0") & vbCrLf & vbCrLf
+                                            "LL+IM (Case 2)" & vbTab & UnfactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 0).ToString("0.0") & vbCrLf & vbCrLf
             End If
 
             ' The diagram is built from the section as possibly reduced above. Its points are read
@@ -955,13 +955,13 @@ Partial Module LoadRating
                                      MySectionForces.dblSecForcesLS(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 2), _
                                      MySectionForces.dblSecForcesLS(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 2))
 
-        FactoredLL(2, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(2, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 2, 0), _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 2, 0))
 
-        FactoredLL(2, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(2, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 2, 1), _
@@ -998,13 +998,13 @@ Partial Module LoadRating
                                      MySectionForces.dblSecForcesLS(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 0), _
                                      MySectionForces.dblSecForcesLS(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 0))
 
-        FactoredLL(0, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(0, 0) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 0, 0), _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Ceiling(ElevAlongWall_ft * 10), 0, 0))
 
-        FactoredLL(0, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
+        UnfactoredLL(0, 1) = StdFun.Interpolate(ElevAlongWall_ft, _
                                               Math.Floor(ElevAlongWall_ft * 10) / 10, _
                                               Math.Ceiling(ElevAlongWall_ft * 10) / 10, _
                                               MySecForcesLLIM(MyGeometry.iNoOfCells + 1, Math.Floor(ElevAlongWall_ft * 10), 0, 1), _
@@ -1051,12 +1051,12 @@ Partial Module LoadRating
         FactoredAxial1(0, 0) = DCin(0) + DWin(0) + EVin(0) + EHin(0)
         FactoredAxial1(2, 0) = DCin(2) + DWin(2) + EVin(2) + EHin(2)
 
-        If FactoredLL(0, 0) <= 0 Then
-            FactoredLL2(0, 0) = LLInvFact * FactoredLL(0, 0)    'Live and Dynamic Load
+        If UnfactoredLL(0, 0) <= 0 Then
+            FactoredLL2(0, 0) = LLInvFact * UnfactoredLL(0, 0)    'Live and Dynamic Load
             If FactoredAxial1(2, 0) > 0 Then
-                FactoredLL2(2, 0) = LLInvFact * FactoredLL(2, 1)
+                FactoredLL2(2, 0) = LLInvFact * UnfactoredLL(2, 1)
             Else
-                FactoredLL2(2, 0) = LLInvFact * FactoredLL(2, 0)
+                FactoredLL2(2, 0) = LLInvFact * UnfactoredLL(2, 0)
             End If
         Else
             FactoredLL2(0, 0) = 0
@@ -1110,12 +1110,12 @@ Partial Module LoadRating
         FactoredAxial1(0, 1) = DCin(0) + DWin(0) + EVin(0) + EHin(0)
         FactoredAxial1(2, 1) = DCin(2) + DWin(2) + EVin(2) + EHin(2)
 
-        If FactoredLL(0, 1) >= 0 Then
-            FactoredLL2(0, 1) = LLInvFact * FactoredLL(0, 1)    'Live and Dynamic Load
+        If UnfactoredLL(0, 1) >= 0 Then
+            FactoredLL2(0, 1) = LLInvFact * UnfactoredLL(0, 1)    'Live and Dynamic Load
             If FactoredAxial1(2, 1) > 0 Then
-                FactoredLL2(2, 1) = LLInvFact * FactoredLL(2, 1)
+                FactoredLL2(2, 1) = LLInvFact * UnfactoredLL(2, 1)
             Else
-                FactoredLL2(2, 1) = LLInvFact * FactoredLL(2, 0)
+                FactoredLL2(2, 1) = LLInvFact * UnfactoredLL(2, 0)
             End If
         Else
             FactoredLL2(0, 1) = 0
@@ -1147,8 +1147,8 @@ Partial Module LoadRating
                                             "EV" & vbTab & vbTab & EVft(0).ToString("0.00") & vbTab & vbTab & EVft(2).ToString("0.0") & vbCrLf & _
                                             "EH" & vbTab & vbTab & EHft(0).ToString("0.00") & vbTab & vbTab & EHft(2).ToString("0.0") & vbCrLf & _
                                             "LS" & vbTab & vbTab & LSft(0).ToString("0.00") & vbTab & vbTab & LSft(2).ToString("0.0") & vbCrLf & _
-                                            "LL+IM (min.)" & vbTab & FactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 0).ToString("0.0") & vbCrLf & _
-                                            "LL+IM (max.)" & vbTab & FactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
+                                            "LL+IM (min.)" & vbTab & UnfactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 0).ToString("0.0") & vbCrLf & _
+                                            "LL+IM (max.)" & vbTab & UnfactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
 
             sRatingIntermediateCalcs = sRatingIntermediateCalcs & "Factored Compressive" _
                                                    & " Axial Load = " & (-FactoredAxial1(0, 0) + -FactoredAxial2(0, 0)).ToString("0.00") & " kip" _
@@ -1184,8 +1184,8 @@ Partial Module LoadRating
             Else
                 LSin(2) = 0
             End If
-            If FactoredLL(2, 1) > 0 Then
-                FactoredLL2(2, 1) = LLInvFact * FactoredLL(2, 1)    'Live and Dynamic Load
+            If UnfactoredLL(2, 1) > 0 Then
+                FactoredLL2(2, 1) = LLInvFact * UnfactoredLL(2, 1)    'Live and Dynamic Load
             Else
                 FactoredLL2(2, 1) = 0
             End If
@@ -1222,8 +1222,8 @@ Partial Module LoadRating
             Else
                 LSin(2) = 0
             End If
-            If FactoredLL(2, 0) < 0 Then
-                FactoredLL2(2, 0) = LLInvFact * FactoredLL(2, 0)    'Live and Dynamic Load
+            If UnfactoredLL(2, 0) < 0 Then
+                FactoredLL2(2, 0) = LLInvFact * UnfactoredLL(2, 0)    'Live and Dynamic Load
             Else
                 FactoredLL2(2, 0) = 0
             End If
@@ -1320,17 +1320,17 @@ Partial Module LoadRating
                                             "LS" & vbTab & vbTab & LSft(0).ToString("0.00") & vbTab & vbTab & LSft(2).ToString("0.0") & vbCrLf
 
             If FactoredAxial1(2, 0) > 0 Then
-                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & FactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 1).ToString("0.0") & vbCrLf
+                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & UnfactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 1).ToString("0.0") & vbCrLf
             Else
-                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & FactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 0).ToString("0.0") & vbCrLf
+                sRatingIntermediateCalcs = sRatingIntermediateCalcs & "LL+IM (Case 1)" & vbTab & UnfactoredLL(0, 0).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 0).ToString("0.0") & vbCrLf
             End If
 
             If FactoredAxial1(2, 1) > 0 Then
                 sRatingIntermediateCalcs = sRatingIntermediateCalcs & _
-                                            "LL+IM (Case 2)" & vbTab & FactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
+                                            "LL+IM (Case 2)" & vbTab & UnfactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 1).ToString("0.0") & vbCrLf & vbCrLf
             Else
                 sRatingIntermediateCalcs = sRatingIntermediateCalcs & _
-                                            "LL+IM (Case 2)" & vbTab & FactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & FactoredLL(2, 0).ToString("0.0") & vbCrLf & vbCrLf
+                                            "LL+IM (Case 2)" & vbTab & UnfactoredLL(0, 1).ToString("0.00") & vbTab & vbTab & UnfactoredLL(2, 0).ToString("0.0") & vbCrLf & vbCrLf
             End If
 
             MyColCapacity = ConcreteDesign.GetInteractionDiagram(MyColProperties_Neg, MyResistFactors, MyMaterials, MyCulvOptions)
