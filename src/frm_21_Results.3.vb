@@ -43,7 +43,7 @@ Partial Public Class frm_21_Results
                         ' CurrentRow.Index is zero-based, hence the +1. If there is no current
                         ' row, or no Index matches, dRow stays Nothing and the next line throws,
                         ' which shows the message.
-                        If drSingle("Index") = CType(dgv_SingleReinfData.CurrentRow.Index + 1, Integer) Then
+                        If drSingle("Index") = dgv_SingleReinfData.CurrentRow.Index + 1 Then
                             dRow = DirectCast(drSingle, DataRow)
                             Exit For
                         End If
@@ -163,7 +163,7 @@ Partial Public Class frm_21_Results
                         drSingle("Index") = IndexCounter
                     Next
                     For Each drSingle In dTable.Rows
-                        If drSingle("Index") = CType(dgv_TwinReinfData.CurrentRow.Index + 1, Integer) Then
+                        If drSingle("Index") = dgv_TwinReinfData.CurrentRow.Index + 1 Then
                             dRow = DirectCast(drSingle, DataRow)
                             Exit For
                         End If
@@ -331,7 +331,7 @@ Partial Public Class frm_21_Results
                         drSingle("Index") = IndexCounter
                     Next
                     For Each drSingle In dTable.Rows
-                        If drSingle("Index") = CType(dgv_TripleReinfData.CurrentRow.Index + 1, Integer) Then
+                        If drSingle("Index") = dgv_TripleReinfData.CurrentRow.Index + 1 Then
                             dRow = DirectCast(drSingle, DataRow)
                             Exit For
                         End If
