@@ -1356,10 +1356,11 @@ Partial Module FileIO
             End If
 
         Catch ex As Exception
-            ' After the message the function runs off the end and returns the False set before the
-            ' Try. A caller then sees "unchanged" for a missing file, XML that does not parse, a
-            ' value CDbl cannot convert, or an axle tag whose index falls outside its array.
+            ' A missing file, XML that does not parse, a value CDbl cannot convert, or an axle tag
+            ' whose index falls outside its array counts as changed, so the caller still offers to
+            ' save.
             MsgBox("Program error.  " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "CulvertCalc Program Error")
+            Return True
 
         End Try
     End Function

@@ -99,6 +99,11 @@ Public Class FileIOSlipsTests
         FileIO.ReadInputParameters(file)
         Assert.Equal("x < y & z", m.TheCulvert.ProjectInfo.strComments)
         Assert.Equal("T&T", m.TheCulvert.VehicleList("A&B <1>").strVehicleType)
+        ' A saved file that no longer reads is a change, so the user is asked to save.
+        IO.File.WriteAllText(file, "<")
+        Using New MessageAnswerer
+            Assert.True(FileIO.CheckSavedFileForChanges(file))
+        End Using
         IO.File.Delete(file)
     End Sub
 End Class
