@@ -684,7 +684,7 @@ Public Class frm_03_DesignGeometry
             frm_01_MainAppForm.TheCulvert.CulvertOptions.bIsDefaultWallThicknessUsed = True
 
             'Sets the value of ExtWallThick then updates the model value
-            If ntxt_ClearHeight.Text > 9 Then
+            If Val(ntxt_ClearHeight.Text) > 9 Then
                 ntxt_ExtWallThick.Text = Math.Floor(Val(ntxt_ClearHeight.Text))
                 frm_01_MainAppForm.TheCulvert.Geometry.dblMinExtWallThick = Math.Floor(Val(ntxt_ClearHeight.Text))
             Else

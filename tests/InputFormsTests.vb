@@ -34,6 +34,11 @@ Public Class InputFormsTests
             g.chk_UseDefaultWallThickness.Checked = False
             g.ntxt_ExtWallThick.Text = ""
             g.ntxt_ExtWallThick.Text = "9"
+            ' Default walls taken while the height box is empty.
+            g.ntxt_ClearHeight.Text = ""
+            g.chk_UseDefaultWallThickness.Checked = True
+            Assert.Equal(9.0, Main.TheCulvert.Geometry.dblMinExtWallThick)
+            g.ntxt_ClearHeight.Text = "3"
             EndProject(Main)
         End Using
     End Sub
