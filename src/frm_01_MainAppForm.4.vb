@@ -425,7 +425,9 @@ Partial Public Class frm_01_MainAppForm
                     If DGV.Columns(DGV_ColumnIndex).Visible = False Then
                         Do
                             DGV_ColumnIndex += 1
-                        Loop Until DGV.Columns(DGV_ColumnIndex).Visible = True Or DGV_ColumnIndex >= DGV.ColumnCount
+                        Loop Until DGV_ColumnIndex >= DGV.ColumnCount OrElse DGV.Columns(DGV_ColumnIndex).Visible = True
+                        ' No visible column is left for this field or the ones after it.
+                        If DGV_ColumnIndex >= DGV.ColumnCount Then Exit For
                     End If
 
                     If DGV_dt IsNot Nothing Then
