@@ -126,15 +126,24 @@ Public Class NumericTextBox
                 Else
                     BackColor = m_OrigBackColor
                     m_DataErrExists = False
-                    ' This box alone decides the button, so a valid entry here re-enables it even
-                    ' while another box is in error.
-                    My.Forms.frm_21_Results.btn_AutoDesign.Enabled = True
+                    ' The button comes back only when no box of an open window is still in error.
+                    My.Forms.frm_21_Results.btn_AutoDesign.Enabled = Not (From f As Form In Application.OpenForms Where HasDataErr(f)).Any()
                 End If
             End If
         End If
 
 
     End Sub
+    ''' <summary>
+    ''' True when a NumericTextBox among the control's children, at any depth, is in error.
+    ''' </summary>
+    Private Shared Function HasDataErr(ByVal Parent As Control) As Boolean
+        For Each Ctrl As Control In Parent.Controls
+            If TypeOf Ctrl Is NumericTextBox AndAlso DirectCast(Ctrl, NumericTextBox).DataErrExists OrElse HasDataErr(Ctrl) Then Return True
+        Next
+        Return False
+    End Function
+
     Private Sub InitializeComponent()
         Me.SuspendLayout()
         TextAlign = System.Windows.Forms.HorizontalAlignment.Right
