@@ -373,9 +373,9 @@ Partial Public Class frm_01_MainAppForm
         If DGV.CurrentRow Is Nothing = False Then RowIndex = DGV.CurrentRow.Index
         ' Under Mono the new row is only selected, never made current (frm_21_Results' MouseDown).
         If DGV.AllowUserToAddRows AndAlso DGV.Rows(DGV.NewRowIndex).Selected Then RowIndex = DGV.NewRowIndex
-        ' A fully selected row is pasted from the first column. Otherwise pasting starts at the
-        ' current cell's column.
-        If DGV.Rows(RowIndex).Selected = True Then
+        ' A fully selected row, or no row at all, is pasted from the first column. Otherwise
+        ' pasting starts at the current cell's column.
+        If RowIndex < 0 OrElse DGV.Rows(RowIndex).Selected = True Then
             ColumnIndex = 0
         Else
             ColumnIndex = DGV.CurrentCell.ColumnIndex

@@ -59,6 +59,11 @@ Public Class ResultsGridTests
         ' The next auto design shows its own rows again.
         R.btn_AutoDesign.PerformClick()
         Assert.Equal({"2.00", "10.00"}, Fills(R))
+        ' Pasted into an emptied grid with no row current, the line becomes a row.
+        R.ResultsGridViewDataSets.RCB_Single_DataSet.Clear()
+        g.CurrentCell = Nothing
+        Main.PasteToolStripMenuItem1.PerformClick()
+        Assert.Equal({"10.00"}, Fills(R))
         R.Close()
     End Sub
 
