@@ -335,9 +335,9 @@ Partial Public Class frm_01_MainAppForm
                 Dim ClipboardText As String
                 DGV = ActiveMDI.ActiveControl
                 DGV_bs = DGV.DataSource
-                ' Grid paste works only for the three results tables. Any other data member is
-                ' ignored.
-                Select Case DGV_bs.DataMember
+                ' Grid paste works only for the three results tables. Any other data member, or a
+                ' grid with no binding source such as the truck editor's axles, is ignored.
+                Select Case DGV_bs?.DataMember
                     Case "RCB_Single_DataSet"
                         DGV_dt = frm_21_Results.ResultsGridViewDataSets.RCB_Single_DataSet
                     Case "RCB_Double_DataSet"

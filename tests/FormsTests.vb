@@ -78,6 +78,16 @@ Public Class FormsTests
         Assert.Same(Truck, Vehicles("T2"))
         Assert.Equal(1, Vehicles.Count)
         Assert.Equal("3 30 14 True", String.Join(" ", Truck.iNoOfAxles, Truck.dblAxleWeightsIO(2), Truck.dblAxleSpacingIO(1), Truck.bIsLiveLoadItem))
+
+        ' Edit > Paste in the axle grid of the editor that Live Load's Add Truck opens.
+        Dim Main = ShowMainWindow()
+        Main.LiveLoadToolStripMenuItem1.PerformClick()
+        IxtaVan.My.MyProject.Forms.frm_09_LiveLoad.btn_AddTruck.PerformClick()
+        Dim ed = IxtaVan.My.MyProject.Forms.frm_10_VehicleEditor
+        ed.dgv_Axles.Focus()
+        Main.PasteToolStripMenuItem1.PerformClick()
+        ed.Close()
+        Main.CloseAllToolStripMenuItem1.PerformClick()
     End Sub
 
     <Fact>
