@@ -21,6 +21,8 @@ Partial Public Class frm_01_MainAppForm
         Select Case DiagResult
             Case MsgBoxResult.Yes
                 SaveFile()
+                ' A cancelled Save dialog keeps the application open too.
+                e.Cancel = Not System.IO.File.Exists(AppInfo.ProjectFile)
             ' Cancel keeps the application open. No falls through and lets the form close without
             ' saving.
             Case MsgBoxResult.Cancel
@@ -46,6 +48,8 @@ Partial Public Class frm_01_MainAppForm
         Select Case DiagResult
             Case MsgBoxResult.Yes
                 SaveFile()
+                ' A cancelled Save dialog leaves the project as it is, as Cancel does.
+                If Not System.IO.File.Exists(AppInfo.ProjectFile) Then Exit Sub
             Case MsgBoxResult.No
             Case MsgBoxResult.Cancel
                 Exit Sub
@@ -93,6 +97,8 @@ Partial Public Class frm_01_MainAppForm
         Select Case DiagResult
             Case MsgBoxResult.Yes
                 SaveFile()
+                ' A cancelled Save dialog leaves the project as it is, as Cancel does.
+                If Not System.IO.File.Exists(AppInfo.ProjectFile) Then Exit Sub
             Case MsgBoxResult.No
             Case MsgBoxResult.Cancel
                 Exit Sub
@@ -126,6 +132,8 @@ Partial Public Class frm_01_MainAppForm
         Select Case DiagResult
             Case MsgBoxResult.Yes
                 SaveFile()
+                ' A cancelled Save dialog leaves the project as it is, as Cancel does.
+                If Not System.IO.File.Exists(AppInfo.ProjectFile) Then Exit Sub
             Case MsgBoxResult.No
             Case MsgBoxResult.Cancel
                 Exit Sub

@@ -44,6 +44,19 @@ Public Class InputFormsTests
     End Sub
 
     <Fact>
+    Public Sub ProjectStaysWhenItsSaveIsCancelledInTheDialog()
+        Using Answers As New MessageAnswerer(DialogResult.Yes)
+            Dim Main = StartProject()
+            Main.TheCulvert.Geometry.dblFillDepthIO = 12
+            Main.NewProjectToolStripMenuItem1.PerformClick()
+            Assert.Equal({"Do you want to save file?"}, Answers.Texts)
+            Assert.Equal(12.0, Main.TheCulvert.Geometry.dblFillDepthIO)
+            Main.TheCulvert.Geometry.dblFillDepthIO = 0
+            EndProject(Main)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReinforcingWindowWithHiddenBoxesGivesWayToTheMetricOne()
         Using Answers As New MessageAnswerer
             Dim Main = StartProject()

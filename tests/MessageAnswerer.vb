@@ -19,6 +19,9 @@ Friend Class MessageAnswerer
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = Answer
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                ' A file dialog is cancelled.
+                f.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub
