@@ -24,6 +24,9 @@ Partial Module FileIO
       ' Load throws for a missing file or malformed XML. The Catch then reports it before any
       ' model field has been changed.
       objXMLDoc.Load(FileName)    ' load the file
+      ' The vehicle list is cleared only once the file has loaded, so entries from the previous
+      ' project do not remain, and a file that cannot be read leaves them in place.
+      frm_01_MainAppForm.TheCulvert.VehicleList.Clear()
       Dim root As XmlElement = objXMLDoc.DocumentElement
       Dim node As XmlNode
 
@@ -507,10 +510,9 @@ Partial Module FileIO
             Next
           End If
           ' The vehicle is added only after all its children are read. A conversion failure inside
-          ' a vehicle therefore throws before this line, and that vehicle is not added. The list
-          ' is never cleared here: each cls_Vehicle node is appended, in file order, to whatever
-          ' the list already holds. A vehicle without a strVehicleName element is added under
-          ' whatever strVehicleName a new cls_Vehicle starts with.
+          ' a vehicle therefore throws before this line, and that vehicle is not added. Each
+          ' cls_Vehicle node is appended in file order. A vehicle without a strVehicleName element
+          ' is added under whatever strVehicleName a new cls_Vehicle starts with.
           frm_01_MainAppForm.TheCulvert.VehicleList.Add(vehicle01, vehicle01.strVehicleName)
         End If
 

@@ -152,9 +152,6 @@ Partial Public Class frm_01_MainAppForm
         ' Otherwise it loses the cursor when LoadDataIntoOpenForms closes its window for the
         ' file's mode, and its handler writes the previous project's text into the file just read.
         Controls.OfType(Of MdiClient)().First().Focus()
-        ' The vehicle list is cleared before reading so entries from the previous project do not
-        ' remain.
-        TheCulvert.VehicleList.Clear()
         AppInfo.ProjectFile = File_Name
         ReadInputParameters(AppInfo.ProjectFile)
 

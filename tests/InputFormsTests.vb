@@ -118,6 +118,9 @@ Public Class InputFormsTests
             Main.NewProjectToolStripMenuItem1.PerformClick()
             Assert.Equal(0.0, Main.TheCulvert.Geometry.dblFillDepthIO)
             IO.File.Delete(Design) : IO.File.Delete(Metric)
+            ' A recent file that is gone leaves the project's vehicles.
+            Recent.First().PerformClick()
+            Assert.Contains("HL93 Truck", From v As cls_Vehicle In Main.TheCulvert.VehicleList Select v.strVehicleName)
             For i = 1 To 10
                 SaveSetting("CulvertCalc", "MRU", "File" & i, RecentFiles(i - 1))
             Next
