@@ -103,7 +103,7 @@ Public Class NumericTextBox
             BackColor = m_OrigBackColor
             m_DataErrExists = False
 
-            Value = Val(Text)
+            Value = CDbl(Text)
             If CheckRange Then
                 ' Both bounds are inclusive: with MinValue 0 and MaxValue 10, 10 passes and 10.5
                 ' is rejected.

@@ -30,6 +30,13 @@ Public Class InputFormsTests
             g.ntxt_ClearSpan.Text = "12"
             g.ntxt_ClearHeight.Focus()
             Assert.Equal(12.0, Main.TheCulvert.Geometry.dblCellSpanIO)
+            ' A pasted "12,5" is checked as the 125 it is stored as.
+            g.ntxt_ClearSpan.Focus()
+            g.ntxt_ClearSpan.Text = "12,5"
+            g.ntxt_ClearHeight.Focus()
+            Assert.Equal("Clear Span value is greater than maximum value.  Re-enter a valid value.", Answers.Texts.Last())
+            g.ntxt_ClearSpan.Text = "12"
+            g.ntxt_ClearHeight.Focus()
             ' An emptied exterior wall box mirrored into the interior one.
             g.chk_UseDefaultWallThickness.Checked = False
             g.ntxt_ExtWallThick.Text = ""
